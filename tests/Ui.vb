@@ -1,0 +1,99 @@
+' Test helpers: start the program from a fresh data folder, answer its modal dialogs and record
+' the text of every message box it shows.
+Imports System.IO
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Friend Class Ui
+    Implements IDisposable
+
+    Public ReadOnly Texts As New List(Of String)
+    ''' <summary>Called with every other modal dialog the program opens (file dialogs, sub forms).</summary>
+    Public OnDialog As Action(Of Form)
+    Private ReadOnly answers As Queue(Of DialogResult)
+    Private ReadOnly timer As New Timer With {.Interval = 20}
+
+    ''' <summary>Answers message boxes in turn with the given results, then with OK.</summary>
+    Public Sub New(ParamArray answers() As DialogResult)
+        Me.answers = New Queue(Of DialogResult)(answers)
+        AddHandler timer.Tick, AddressOf Tick
+        timer.Start()
+    End Sub
+
+    Private Sub Tick(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
+            ElseIf f.Modal AndAlso OnDialog IsNot Nothing Then
+                Dim d = OnDialog
+                OnDialog = Nothing
+                d(f)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The text of the last message box, or "" when none was shown.</summary>
+    Public ReadOnly Property Last As String
+        Get
+            Return If(Texts.Count > 0, Texts(Texts.Count - 1), "")
+        End Get
+    End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Stop()
+        timer.Dispose()
+    End Sub
+
+    ''' <summary>Runs a private event handler or method of the program, as its control would.</summary>
+    Public Shared Function Run(target As Object, name As String, ParamArray args() As Object) As Object
+        Dim t As Type = If(TypeOf target Is Type, DirectCast(target, Type), target.GetType())
+        Dim m = t.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static)
+        If args.Length = 0 AndAlso m.GetParameters().Length = 2 Then args = {Nothing, EventArgs.Empty}
+        Try
+            Return m.Invoke(If(TypeOf target Is Type, Nothing, target), args)
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+    ''' <summary>A private field of a form.</summary>
+    Public Shared Function Field(target As Object, name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target)
+    End Function
+
+    ''' <summary>
+    ''' Starts the program's main form (its default instance, which the modules use) in a new
+    ''' folder holding copies of the shipped data files, as the program starts from its own folder.
+    ''' </summary>
+    Public Shared Function Start(Optional ByVal ui As Ui = Nothing) As mainapp
+        Dim dir = Path.Combine(Path.GetTempPath(), "kiri" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        For Each f In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory)
+            If {".txt", ".mst", ".ini", ".pfd", ".ksd"}.Contains(Path.GetExtension(f)) Then File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
+        Next
+        Directory.SetCurrentDirectory(dir)
+        Stop_()
+        Dim own = ui Is Nothing
+        If own Then ui = New Ui()
+        Dim m = WindowsApplication1.My.MyProject.Forms.mainapp
+        m.Show()
+        If own Then ui.Dispose()
+        Return m
+    End Function
+
+    ''' <summary>Closes the main form as the 終了 menu does, without asking.</summary>
+    Public Shared Sub Stop_()
+        If WindowsApplication1.My.MyProject.Forms.m_mainapp IsNot Nothing Then
+            WindowsApplication1.My.MyProject.Forms.mainapp.Dispose()
+            WindowsApplication1.My.MyProject.Forms.mainapp = Nothing
+        End If
+    End Sub
+
+    ''' <summary>A file in the program's current folder.</summary>
+    Public Shared Function DataPath(name As String) As String
+        Return Path.Combine(Directory.GetCurrentDirectory(), name)
+    End Function
+End Class
