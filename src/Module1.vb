@@ -205,6 +205,8 @@ Module Module1
             FileGet(gn, ED_envd, 1)
             FileClose(gn)
             US_Envf = True
+            ' KJT 0 to 2 is the calculation type 1 to 3 that Module2 reads.
+            KJtype = ED_envd.KJT + 1
 
             ' US_EnvBunf becomes True when any Sclisf flag is set.
             Env_Bunr_Chek()
@@ -259,6 +261,7 @@ Module Module1
         ' opening.
         FilePut(gn, ED_envd)
         FileClose(gn)
+        KJtype = ED_envd.KJT + 1
 
         Env_Bunr_Chek()
 

@@ -621,7 +621,9 @@ Public Class mainapp
     Private Sub DataGridView1_CellValidating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) _
                                              Handles DataGridView1.CellValidating
         Dim Dgvp As DataGridView = CType(sender, DataGridView)
-        Dagv_Mode = Dgvp.IsCurrentCellDirty
+        ' Mono's grid never reports a dirty cell, so an edit is also told by the edited value
+        ' differing from the stored one.
+        Dagv_Mode = Dgvp.IsCurrentCellDirty OrElse (Dgvp.IsCurrentCellInEditMode AndAlso CStr(e.FormattedValue) <> CStr(Dgvp(e.ColumnIndex, e.RowIndex).Value))
         ' Validation is skipped while loading, during programmatic moves, or while
         ' SelectionChanged is moving the cursor. BF_Movf is cleared here, so each flagged move
         ' suppresses only one validation.
@@ -681,7 +683,7 @@ Umove_Ok:
 
             ' The checks run only on a dirty edit that was not cancelled, or on any non-empty
             ' value while class input is on.
-            If (e.Cancel = False And Dgvp.IsCurrentCellDirty) Or (MV_bunf And e.FormattedValue <> "") Then
+            If (e.Cancel = False And Dagv_Mode) Or (MV_bunf And e.FormattedValue <> "") Then
                 Select Case ColNam
                     Case "Ckig"
                         Exit Select
