@@ -11,12 +11,13 @@ Friend Class Ui
     Public ReadOnly Texts As New List(Of String)
     ''' <summary>Called with every other modal dialog the program opens (file dialogs, sub forms).</summary>
     Public OnDialog As Action(Of Form)
-    Private ReadOnly answers As Queue(Of DialogResult)
+    ''' <summary>Answers for the next message boxes, in turn; OK once it is empty.</summary>
+    Public ReadOnly Answers As Queue(Of DialogResult)
     Private ReadOnly timer As New Timer With {.Interval = 20}
 
     ''' <summary>Answers message boxes in turn with the given results, then with OK.</summary>
     Public Sub New(ParamArray answers() As DialogResult)
-        Me.answers = New Queue(Of DialogResult)(answers)
+        Me.Answers = New Queue(Of DialogResult)(answers)
         AddHandler timer.Tick, AddressOf Tick
         timer.Start()
     End Sub
@@ -26,7 +27,7 @@ Friend Class Ui
             If Not f.Visible Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 Texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                f.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
+                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
             ElseIf f.Modal AndAlso OnDialog IsNot Nothing Then
                 Dim d = OnDialog
                 OnDialog = Nothing
