@@ -296,7 +296,8 @@ Public Class Form_Print1
         Dim Po_pgsp As New Printing.PageSettings
         Dim Po_pgset As New System.Windows.Forms.PageSetupDialog
         For Each Pa4_pf In PrintDocument1.PrinterSettings.PaperSizes
-            If Pa4_pf.Kind = PoRawK Then
+            ' Mono reports every paper of a CUPS printer as Custom, so the paper name is compared too.
+            If Pa4_pf.Kind = PoRawK OrElse (Pa4_pf.Kind = Printing.PaperKind.Custom AndAlso Pa4_pf.PaperName.StartsWith(PoRawK.ToString())) Then
                 Po_pgsp.PaperSize = Pa4_pf
                 Exit For
             End If
@@ -308,6 +309,7 @@ Public Class Form_Print1
         ' Landscape is set before Bounds is read, so height and width are already swapped for B5
         ' landscape.
         Po_pgsp.Landscape = PoLandS
+        SB_PgLand(Po_pgsp)
         ' Bounds is in hundredths of an inch, and this converts it to millimetres. For example,
         ' 1169 becomes 296.9 mm.
         PoPagH = Po_pgsp.Bounds.Height / 100 * 25.4F
@@ -544,7 +546,7 @@ Public Class Form_Print1
         Po_StrF = New Drawing.StringFormat()
         Po_Rect = New Drawing.RectangleF(0, 0, 100, 10)
         Po_B1w = Po_Dr.MeasureString("B", Pfont).Width
-        po_spw = Po_Dr.MeasureString(" ", Pfont).Width
+        po_spw = Po_Dr.MeasureString(" ", Pfont).Width * FU_MesMm(Po_Dr)
 
         Po_StrSiz = System.Windows.Forms.TextRenderer.MeasureText(Po_Dr, "0", Pfont, New Drawing.Size(100, 100), System.Windows.Forms.TextFormatFlags.NoPadding)
         ' *** 文字列は 0～9、A～Z B1w = 内部余白 ***
@@ -560,8 +562,8 @@ Public Class Form_Print1
             Dim rect As System.Drawing.RectangleF = Po_Ichi(0).GetBounds(Po_Dr)
             ' This is overwritten for every field, so the last field's height becomes the line
             ' height.
-            PFont_Hs = rect.Height   ' 文字の行の高さを文字から測って配列の時に計算
-            Po_LenHAN = Po_Dr.MeasureString(item, Pfont).Width
+            PFont_Hs = rect.Height * FU_MesMm(Po_Dr)   ' 文字の行の高さを文字から測って配列の時に計算
+            Po_LenHAN = Po_Dr.MeasureString(item, Pfont).Width * FU_MesMm(Po_Dr)
 
             ' 0.35277778 is 25.4 / 72, which converts points to millimetres.
             Po_LenMm = Po_LenHAN * 0.35277778F  ' （Incchi; * 72） / 25.4
@@ -573,7 +575,7 @@ Public Class Form_Print1
             End If
             PoDatp(Po_CntYY - 1, 1) = Po_LenHAN
 
-            Ppgl += rect.Width
+            Ppgl += rect.Width * FU_MesMm(Po_Dr)
 
         Next
 
@@ -764,7 +766,7 @@ Public Class Form_Print1
         If FU_PrjyohoC("page", Po_poj, Po_bufpsp, Po_pgsp) Then
 
             Po_His = CStr(PageNo) + "/" + CStr(PageNoT)
-            dra1.DrawString(Po_His, objFont, bsh, Po_bufpsp(1), Po_bufpsp(2))  ' ページ行
+            SB_DrawStr(dra1, Po_His, objFont, bsh, Po_bufpsp(1), Po_bufpsp(2))  ' ページ行
 
         End If
         If FU_PrjyohoC("date", Po_poj, Po_bufpsp, Po_pgsp) And CB_Date.Checked = True Then  ' 日付設定
@@ -777,24 +779,24 @@ Public Class Form_Print1
             Po_DT(4) = PoDate(2)
             Po_DT(5) = "日"
             Po_His = String.Concat(Po_DT)
-            dra1.DrawString(Po_His, objFont, bsh, Po_bufpsp(1), Po_bufpsp(2)) '
+            SB_DrawStr(dra1, Po_His, objFont, bsh, Po_bufpsp(1), Po_bufpsp(2)) '
 
         End If
 
         If FU_PrjyohoC("hdat1", Po_poj, Po_bufpsp, Po_pgsp) And TB_Od1.Text.Trim() <> "" Then  ' 見出し１設定
             Po_His = TB_Od1.Text.Trim() ' 項目
-            dra1.DrawString(Po_His, objFont, bsh, Po_bufpsp(1), Po_bufpsp(2))
+            SB_DrawStr(dra1, Po_His, objFont, bsh, Po_bufpsp(1), Po_bufpsp(2))
         End If
         If FU_PrjyohoC("hdat2", Po_poj, Po_bufpsp, Po_pgsp) And TB_Od2.Text.Trim() <> "" Then  ' 見出し２設定
 
             Po_His = TB_Od2.Text.Trim() ' 項目
-            dra1.DrawString(Po_His, objFont, bsh, Po_bufpsp(1), Po_bufpsp(2))
+            SB_DrawStr(dra1, Po_His, objFont, bsh, Po_bufpsp(1), Po_bufpsp(2))
         End If
 
         If FU_PrjyohoC("hout", Po_poj, Po_bufpsp, Po_pgsp) Then ' 各寸法データの内容を書く
 
             Po_His = PF_LData(Po_poj)(3).Trim() ' 項目
-            dra1.DrawString(Po_His, objFont, bsh, Po_bufpsp(1), Po_bufpsp(2))
+            SB_DrawStr(dra1, Po_His, objFont, bsh, Po_bufpsp(1), Po_bufpsp(2))
         End If
 
         ' When UserFlg is False, a semi-transparent watermark (alpha 100 of 255) is drawn. It is
@@ -804,10 +806,10 @@ Public Class Form_Print1
             Dim bsh2 = New SolidBrush(Color.FromArgb(100, Color.Black))
             Dim Sample_fo = New Drawing.Font("メイリオ", 45, FontStyle.Bold)
             Dim Sample_str As String = "サ ン プ ル 印 刷"
-            Dim Sample_w As Single = dra1.MeasureString(Sample_str, Sample_fo).Width
+            Dim Sample_w As Single = dra1.MeasureString(Sample_str, Sample_fo).Width * FU_MesMm(dra1)
             Dim Sample_top As Single = (PoPagH - Po_pgsp.Margins.Top - Po_pgsp.Margins.Bottom) / 2
             Dim Sample_left As Single = (PoPagW - Po_pgsp.Margins.Left - Po_pgsp.Margins.Right) / 2 - Sample_w / 2
-            dra1.DrawString(Sample_str, Sample_fo, bsh2, Sample_left + Po_pgsp.Margins.Left, Sample_top)
+            SB_DrawStr(dra1, Sample_str, Sample_fo, bsh2, Sample_left + Po_pgsp.Margins.Left, Sample_top)
             bsh2.Dispose()
             Sample_fo.Dispose()
         End If
@@ -826,7 +828,7 @@ Public Class Form_Print1
         po_xx = PoDop(0)
         po_yy = PoDop(1)
         po_yy2 = po_yy + PFont_Hs
-        dra1.DrawString(Po_tyt, objFont, bsh, po_xx, po_yy)
+        SB_DrawStr(dra1, Po_tyt, objFont, bsh, po_xx, po_yy)
 
         ' The underline runs from the data start to the right margin, one line height below the
         ' title.
@@ -853,7 +855,7 @@ Public Class Form_Print1
                 Po_Rect.X = PoDatp(0, 0)
                 Po_Rect.Width = PoDatp(0, 1)
 
-                dra1.DrawString(Po_His, objFont, bsh, Po_Rect, Po_StrF)
+                SB_DrawStr(dra1, Po_His, objFont, bsh, Po_Rect, Po_StrF)
 
                 With TForm.DataGridView1
                     For Po_L2 As Integer = 0 To 11
@@ -866,7 +868,7 @@ Public Class Form_Print1
                         Po_Rect.X = PoDatp(Po_L2 + 1, 0)
                         Po_Rect.Width = PoDatp(Po_L2 + 1, 1)
                         Po_His = PF_LData(PoDdatap)(Po_L2 + 2).Trim() ' データ項目
-                        dra1.DrawString(Po_His, objFont, bsh, Po_Rect, Po_StrF)
+                        SB_DrawStr(dra1, Po_His, objFont, bsh, Po_Rect, Po_StrF)
 
                     Next
                 End With
@@ -927,7 +929,7 @@ Public Class Form_Print1
                     Po_Rect.X = PoDatp(0, 0)
                     Po_Rect.Width = PoDatp(0, 1)
 
-                    dra1.DrawString(Po_His, objFont, bsh, Po_Rect, Po_StrF)
+                    SB_DrawStr(dra1, Po_His, objFont, bsh, Po_Rect, Po_StrF)
 
                     With TForm.DataGridView1
                         For Po_L2 As Integer = 0 To 11
@@ -940,7 +942,7 @@ Public Class Form_Print1
                             Po_Rect.Width = PoDatp(Po_L2 + 1, 1)
 
                             Po_His = .Rows(Po_Ddpoi).Cells(Po_L2).Value ' データ項目
-                            dra1.DrawString(Po_His, objFont, bsh, Po_Rect, Po_StrF)
+                            SB_DrawStr(dra1, Po_His, objFont, bsh, Po_Rect, Po_StrF)
 
                         Next
                     End With

@@ -412,6 +412,7 @@ Public Class Form_PrintM
         PageSet.Landscape = PoLandS
         ' RawKind 9 is PaperKind.A4, used for both orientations.
         PageSet.PaperSize.RawKind = 9
+        SB_PgLand(PageSet)
 
         ' A valid "marg" entry replaces the default left margin of 15 and sets all four margins.
         If FU_PrjyohoC("marg", iRtn, Pjyho, PageSet) Then
@@ -598,18 +599,18 @@ Public Class Form_PrintM
                     FftStrm.Alignment = StringAlignment.Center
                     pciwfs.Y = TposY + TyOfs
                     pciwfs.Height = TkikWd2
-                    PrintSz.DrawString("呼び名", Tfnt, Tbru, pciwfs, FftStrm)
+                    SB_DrawStr(PrintSz, "呼び名", Tfnt, Tbru, pciwfs, FftStrm)
                     pciwfs.X = Trow(1)
-                    PrintSz.DrawString("規　格", Tfnt, Tbru, pciwfs, FftStrm)
+                    SB_DrawStr(PrintSz, "規　格", Tfnt, Tbru, pciwfs, FftStrm)
                     pciwfs.X = Trow(20)
                     pciwfs.Width = TcWid
-                    PrintSz.DrawString("重　量", Tfnt, Tbru, pciwfs, FftStrm)
+                    SB_DrawStr(PrintSz, "重　量", Tfnt, Tbru, pciwfs, FftStrm)
                     FftStrm.Alignment = StringAlignment.Far
                     pciwfs.Width = TcWid
                     For iw = 2 To 19
                         K01 = Dtai.ToString("F1") & "m"
                         pciwfs.X = Trow(iw)
-                        PrintSz.DrawString(K01, Tfnt, Tbru, pciwfs, FftStrm)
+                        SB_DrawStr(PrintSz, K01, Tfnt, Tbru, pciwfs, FftStrm)
                         Dtai = Dtai + 0.5
                     Next
                 Else
@@ -623,11 +624,11 @@ Public Class Form_PrintM
                     pciwfs.Height = TkikWd2
                     pciwfs.Y = TposY + TyOfs
                     FftStrm.Alignment = StringAlignment.Center
-                    PrintSz.DrawString("呼び名", Tfnt, Tbru, pciwfs, FftStrm)
+                    SB_DrawStr(PrintSz, "呼び名", Tfnt, Tbru, pciwfs, FftStrm)
                     pciwfs.Y = TposY + TkikWd2 + TyOfs
-                    PrintSz.DrawString("規　格", Tfnt, Tbru, pciwfs, FftStrm)
+                    SB_DrawStr(PrintSz, "規　格", Tfnt, Tbru, pciwfs, FftStrm)
                     pciwfs.Y = TposY + (TkikWd2 * 20) + TyOfs
-                    PrintSz.DrawString("重　量", Tfnt, Tbru, pciwfs, FftStrm)
+                    SB_DrawStr(PrintSz, "重　量", Tfnt, Tbru, pciwfs, FftStrm)
                     FftStrm.Alignment = StringAlignment.Far
                     smSz = TkikWd2 - FontSizeMm2
                     Sink2 = smSz / 2
@@ -635,7 +636,7 @@ Public Class Form_PrintM
                         K01 = Dtai.ToString("F1") & "m"
                         Sink3 = TposY + (TkikWd2 * 2) + ((iw - 1) * TkikWd2)
                         pciwfs.Y = Sink3 + TyOfs
-                        PrintSz.DrawString(K01, Tfnt, Tbru, pciwfs, FftStrm)
+                        SB_DrawStr(PrintSz, K01, Tfnt, Tbru, pciwfs, FftStrm)
                         Dtai = Dtai + 0.5
                     Next
                 End If
@@ -650,10 +651,10 @@ Public Class Form_PrintM
                 FftStrm.Alignment = StringAlignment.Center       '中央や
                 Dim iFnt As System.Drawing.Font
                 iFnt = New Font(Tfnt.Name, CType(Pjyho(2), Integer), GraphicsUnit.Point)
-                swy = PrintSz.MeasureString(mi, iFnt, pptPos, FftStrm).Width   'キャプション幅を取得
+                swy = PrintSz.MeasureString(mi, iFnt, pptPos, FftStrm).Width * FU_MesMm(PrintSz)   'キャプション幅を取得
                 ' The heading is centred on the page width at Y = Pjyho(1); for "mids", Pjyho(2)
                 ' is the font size, not a position.
-                PrintSz.DrawString(mi, iFnt, Tbru, PageWidt / 2, Pjyho(1), FftStrm)        '見出し印刷
+                SB_DrawStr(PrintSz, mi, iFnt, Tbru, PageWidt / 2, Pjyho(1), FftStrm)        '見出し印刷
                 pciwfs.X = (PageWidt / 2) - (swy / 2)                          'キャプション位置取得
                 pciwfs.Y = Pjyho(1)
                 pciwfs.Width = swy                                             'キャプション幅格納
@@ -668,23 +669,23 @@ Public Class Form_PrintM
                 ' The sum is divided by 1000 and Format rounds to whole units, so 1,234,567 prints
                 ' as "1,235".
                 JYU = "総重量 : " & Format(PoJyurT / 1000, "##,###,##0") & "㎏"
-                PrintSz.DrawString(JYU, Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, Pjyho(1), Pjyho(2))
             End If
 
             If FU_PrjyohoC("page", iRtn, Pjyho, PageSet) Then 'ページ数の印刷
                 '図面のラベル出力
                 JYU = String.Format("{0}/{1}頁", PageNo, PageNoT)
-                PrintSz.DrawString(JYU, Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, Pjyho(1), Pjyho(2))
             End If
 
 
             If FU_PrjyohoC("lab1", iRtn, Pjyho, PageSet) And TB_Labl1.Text.Trim <> "" Then     '図面の00ラベル印刷
                 JYU = (LB_Lb1.Text.Trim & " : " & TB_Labl1.Text.Trim)
-                PrintSz.DrawString(JYU, TfntU, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, JYU, TfntU, Tbru, Pjyho(1), Pjyho(2))
             End If
             If FU_PrjyohoC("lab2", iRtn, Pjyho, PageSet) And TB_Labl2.Text.Trim <> "" Then     '図面の00ラベル印刷
                 JYU = (LB_Lb2.Text.Trim & " : " & TB_Labl2.Text.Trim)
-                PrintSz.DrawString(JYU, Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, Pjyho(1), Pjyho(2))
             End If
             Dim iIdX As Integer
             For iIdX = 1 To 3                                                   'komX項目印刷処理
@@ -692,7 +693,7 @@ Public Class Form_PrintM
                 If FU_PrjyohoC(JYU, iRtn, Pjyho, PageSet) Then
                     JYU = FU_DCS_kom(iIdX)
                     If JYU <> "" Then
-                        PrintSz.DrawString(JYU, Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                        SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, Pjyho(1), Pjyho(2))
                     End If
                 End If
             Next
@@ -707,14 +708,14 @@ Public Class Form_PrintM
                         Dim pptPos As Drawing.PointF
                         pptPos = New Drawing.PointF(0, 0)
                         sDX = Pjyho(1)
-                        sDY = PrintSz.MeasureString(JYU, Tfnt, pptPos, FftStrm).Width
+                        sDY = PrintSz.MeasureString(JYU, Tfnt, pptPos, FftStrm).Width * FU_MesMm(PrintSz)
                         ' A date that would run past the right margin is moved left so it ends at
                         ' the margin.
                         If sDX + sDY + PageSet.Margins.Right > PageWidt Then
                             sDX = PageWidt - PageSet.Margins.Right - sDY
 
                         End If
-                        PrintSz.DrawString(JYU, Tfnt, Tbru, sDX, Pjyho(2))
+                        SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, sDX, Pjyho(2))
                     End If
                 End If
             Next
@@ -723,48 +724,48 @@ Public Class Form_PrintM
             Call SB_CpJyhoS(0, Bu)
             If FU_PrjyohoC("ccn", iRtn, Pjyho, PageSet) And ED_envd.CCname.Trim <> "" Then       '社名の印刷
                 JYU = ED_envd.CCname.Trim
-                PrintSz.DrawString(JYU, Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, Pjyho(1), Pjyho(2))
             End If
             If FU_PrjyohoC("ccb1n", iRtn, Pjyho, PageSet) And Bu(0) <> "" Then
-                PrintSz.DrawString(Bu(0), Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, Bu(0), Tfnt, Tbru, Pjyho(1), Pjyho(2))
             End If
             ' After Array.Clear, an empty postcode leaves Bu(1) as Nothing, which VB compares
             ' equal to "", so nothing is drawn.
             If FU_PrjyohoC("ccb1u", iRtn, Pjyho, PageSet) And Bu(1) <> "" Then
-                PrintSz.DrawString(Bu(1), Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, Bu(1), Tfnt, Tbru, Pjyho(1), Pjyho(2))
             End If
             If FU_PrjyohoC("ccb1a", iRtn, Pjyho, PageSet) And Bu(2) <> "" Then
-                PrintSz.DrawString(Bu(2), Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, Bu(2), Tfnt, Tbru, Pjyho(1), Pjyho(2))
                 If Bu(3) <> "" Then
                     ' The second address line is drawn one font height (FontSizeMm2) below the
                     ' first.
-                    PrintSz.DrawString(Bu(3), Tfnt, Tbru, Pjyho(1), Pjyho(2) + FontSizeMm2)
+                    SB_DrawStr(PrintSz, Bu(3), Tfnt, Tbru, Pjyho(1), Pjyho(2) + FontSizeMm2)
                 End If
             End If
             If FU_PrjyohoC("ccb1t", iRtn, Pjyho, PageSet) And Bu(4).Trim <> "" Then
-                PrintSz.DrawString(Bu(4), Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, Bu(4), Tfnt, Tbru, Pjyho(1), Pjyho(2))
             End If
             If FU_PrjyohoC("ccb1f", iRtn, Pjyho, PageSet) And Bu(5) <> "" Then
-                PrintSz.DrawString(Bu(5), Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, Bu(5), Tfnt, Tbru, Pjyho(1), Pjyho(2))
             End If
             Call SB_CpJyhoS(1, Bu)
             If FU_PrjyohoC("ccb2n", iRtn, Pjyho, PageSet) And Bu(0) <> "" Then
-                PrintSz.DrawString(Bu(0), Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, Bu(0), Tfnt, Tbru, Pjyho(1), Pjyho(2))
             End If
             If FU_PrjyohoC("ccb2u", iRtn, Pjyho, PageSet) And Bu(1) <> "" Then
-                PrintSz.DrawString(Bu(1), Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, Bu(1), Tfnt, Tbru, Pjyho(1), Pjyho(2))
             End If
             If FU_PrjyohoC("ccb2a", iRtn, Pjyho, PageSet) And Bu(2) <> "" Then
-                PrintSz.DrawString(Bu(2), Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, Bu(2), Tfnt, Tbru, Pjyho(1), Pjyho(2))
                 If Bu(3) <> "" Then
-                    PrintSz.DrawString(Bu(3), Tfnt, Tbru, Pjyho(1), Pjyho(2) + FontSizeMm2)
+                    SB_DrawStr(PrintSz, Bu(3), Tfnt, Tbru, Pjyho(1), Pjyho(2) + FontSizeMm2)
                 End If
             End If
             If FU_PrjyohoC("ccb2t", iRtn, Pjyho, PageSet) And Bu(4).Trim <> "" Then
-                PrintSz.DrawString(Bu(4), Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, Bu(4), Tfnt, Tbru, Pjyho(1), Pjyho(2))
             End If
             If FU_PrjyohoC("ccb2f", iRtn, Pjyho, PageSet) And Bu(5) <> "" Then
-                PrintSz.DrawString(Bu(5), Tfnt, Tbru, Pjyho(1), Pjyho(2))
+                SB_DrawStr(PrintSz, Bu(5), Tfnt, Tbru, Pjyho(1), Pjyho(2))
             End If
 
             If Not UserFlg Then
@@ -776,10 +777,10 @@ Public Class Form_PrintM
 
                 Dim strngw As String = "サ ン プ ル 印 刷"     '印刷文字列
 
-                Dim stw As Single = PrintSz.MeasureString(strngw, fnt).Width            '文字幅
+                Dim stw As Single = PrintSz.MeasureString(strngw, fnt).Width * FU_MesMm(PrintSz)            '文字幅
                 Dim shgt As Single = (PageHght - PageSet.Margins.Top - PageSet.Margins.Bottom) / 2 '文字列印刷位置高さ
                 Dim sw As Single = ((PageWidt - PageSet.Margins.Left - PageSet.Margins.Right) / 2) - (stw / 2) 'センター
-                PrintSz.DrawString(strngw, fnt, sample, sw + PageSet.Margins.Left, shgt)
+                SB_DrawStr(PrintSz, strngw, fnt, sample, sw + PageSet.Margins.Left, shgt)
                 sample.Dispose()
                 fnt.Dispose()
             End If
@@ -804,10 +805,10 @@ Public Class Form_PrintM
                             FftStrm.Alignment = StringAlignment.Center
                             pciwfs.X = Trow(0)
                             JYU = "D" & .Dxx.ToString("0")
-                            PrintSz.DrawString(JYU, Tfnt, Tbru, pciwfs, FftStrm)
+                            SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, pciwfs, FftStrm)
                             pciwfs.X = Trow(1)
                             JYU = ED_ks(dpoi).Kik.Trim
-                            PrintSz.DrawString(JYU, Tfnt, Tbru, pciwfs, FftStrm)
+                            SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, pciwfs, FftStrm)
                             FftStrm.Alignment = StringAlignment.Far
                             pciwfs.Width = TcWid
                             For idp = 0 To 17
@@ -819,7 +820,7 @@ Public Class Form_PrintM
                                         JYU = JYU & "本"
                                     End If
                                     pciwfs.X = Trow(idp + 2)
-                                    PrintSz.DrawString(JYU, Tfnt, Tbru, pciwfs, FftStrm)
+                                    SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, pciwfs, FftStrm)
                                 End If
                             Next idp
                             pciwfs.X = Trow(20)                                         '重量の表示
@@ -835,7 +836,7 @@ Public Class Form_PrintM
                             If ED_envd.MPL_tkg Then
                                 JYU = JYU & "㎏"
                             End If
-                            PrintSz.DrawString(JYU, Tfnt, Tbru, pciwfs, FftStrm)
+                            SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, pciwfs, FftStrm)
                         End With
                         iHini = iHini + 1
                         PoDatap = PoDatap + 1
@@ -857,10 +858,10 @@ Public Class Form_PrintM
                             FftStrm.Alignment = StringAlignment.Center
                             pciwfs.Y = TposY + TyOfs
                             JYU = "D" & .Dxx.ToString("0")
-                            PrintSz.DrawString(JYU, Tfnt, Tbru, pciwfs, FftStrm)
+                            SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, pciwfs, FftStrm)
                             pciwfs.Y = TposY + TkikWd2 + TyOfs
                             JYU = ED_ks(swp).Kik.Trim
-                            PrintSz.DrawString(JYU, Tfnt, Tbru, pciwfs, FftStrm)
+                            SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, pciwfs, FftStrm)
                             FftStrm.Alignment = StringAlignment.Far
                             For iikk = 0 To 17
                                 If .Lsz(iikk, PoOdata) > 0 Then
@@ -870,7 +871,7 @@ Public Class Form_PrintM
                                     End If
                                     Dwht = TposY + (TkikWd2 * 2) + (iikk * TkikWd2) + TyOfs
                                     pciwfs.Y = Dwht
-                                    PrintSz.DrawString(JYU, Tfnt, Tbru, pciwfs, FftStrm)
+                                    SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, pciwfs, FftStrm)
                                 End If
                             Next
                             pciwfs.Y = TposY + (TkikWd2 * 20) + TyOfs
@@ -883,7 +884,7 @@ Public Class Form_PrintM
                             If ED_envd.MPL_tkg Then
                                 JYU = JYU & "㎏"
                             End If
-                            PrintSz.DrawString(JYU, Tfnt, Tbru, pciwfs, FftStrm)
+                            SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, pciwfs, FftStrm)
                         End With
                         iHini = iHini + 1
                         PoDatap = PoDatap + 1
@@ -892,10 +893,10 @@ Public Class Form_PrintM
             Else
                 Dim sw As Single = (PageHght / 2) + PageSet.Margins.Top
                 JYU = "印刷の出力情報でdoutの設定に不備があるため"
-                PrintSz.DrawString(JYU, Tfnt, Tbru, PageSet.Margins.Left, sw)
+                SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, PageSet.Margins.Left, sw)
                 JYU = "集計データは印刷できません。"
                 sw = sw + Tfnt.Height
-                PrintSz.DrawString(JYU, Tfnt, Tbru, PageSet.Margins.Left, sw)
+                SB_DrawStr(PrintSz, JYU, Tfnt, Tbru, PageSet.Margins.Left, sw)
                 PoDatac = PoDatac + 7
             End If
             FftStrm.Dispose()

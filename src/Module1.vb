@@ -810,6 +810,43 @@ Module Module1
         End Try
         strBuilder.Clear()
     End Sub
+    ''' <summary>
+    ''' Mono's GDI+ measures text in device pixels whatever the PageUnit, so its sizes are turned into
+    ''' millimetres with this factor; elsewhere they already are, and it is 1.
+    ''' </summary>
+    Public Function FU_MesMm(ByVal Pgr As Graphics) As Single
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return 1
+        Return 25.4F / Pgr.DpiX
+    End Function
+    ''' <summary>
+    ''' DrawString for the print pages, which draw in millimetres. Mono's GDI+ places text in device
+    ''' pixels whatever the PageUnit (and draws none in a layout rectangle), so there the position is
+    ''' turned into pixels and the text drawn in pixel units.
+    ''' </summary>
+    Public Sub SB_DrawStr(ByVal Pgr As Graphics, ByVal Pstr As String, ByVal Pfnt As Font, ByVal Pbr As Brush,
+                          ByVal Prc As RectangleF, Optional ByVal Pfmt As StringFormat = Nothing)
+        Dim k As Single = 1
+        Dim Wunit As GraphicsUnit = Pgr.PageUnit
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Wunit = GraphicsUnit.Millimeter Then
+            k = Pgr.DpiX / 25.4F * Pgr.PageScale
+            Pgr.PageUnit = GraphicsUnit.Pixel
+        End If
+        Pgr.DrawString(Pstr, Pfnt, Pbr, New RectangleF(Prc.X * k, Prc.Y * k, Prc.Width * k, Prc.Height * k), Pfmt)
+        Pgr.PageUnit = Wunit
+    End Sub
+    Public Sub SB_DrawStr(ByVal Pgr As Graphics, ByVal Pstr As String, ByVal Pfnt As Font, ByVal Pbr As Brush,
+                          ByVal Px As Single, ByVal Py As Single, Optional ByVal Pfmt As StringFormat = Nothing)
+        SB_DrawStr(Pgr, Pstr, Pfnt, Pbr, New RectangleF(Px, Py, 0, 0), Pfmt)
+    End Sub
+    ''' <summary>
+    ''' Mono's preview and print jobs take the paper as it stands and leave Landscape aside, so there a
+    ''' landscape page gets its paper turned instead.
+    ''' </summary>
+    Public Sub SB_PgLand(ByVal Pps As Printing.PageSettings)
+        If Type.GetType("Mono.Runtime") Is Nothing OrElse Not Pps.Landscape Then Return
+        Pps.PaperSize = New Printing.PaperSize(Pps.PaperSize.PaperName, Pps.PaperSize.Height, Pps.PaperSize.Width)
+        Pps.Landscape = False
+    End Sub
     Public Sub D_PrintfR(ByVal Pfno As Integer)
         Dim fpnm As String
         PF_LDatac = 0

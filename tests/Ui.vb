@@ -9,11 +9,12 @@ Friend Class Ui
     Implements IDisposable
 
     Public ReadOnly Texts As New List(Of String)
-    ''' <summary>Called with every other modal dialog the program opens (file dialogs, sub forms).</summary>
+    ''' <summary>Called once with the next other modal dialog the program opens (file dialogs, sub forms).</summary>
     Public OnDialog As Action(Of Form)
     ''' <summary>Answers for the next message boxes, in turn; OK once it is empty.</summary>
     Public ReadOnly Answers As Queue(Of DialogResult)
     Private ReadOnly timer As New Timer With {.Interval = 20}
+    Private ReadOnly seen As New HashSet(Of Form)
 
     ''' <summary>Answers message boxes in turn with the given results, then with OK.</summary>
     Public Sub New(ParamArray answers() As DialogResult)
@@ -28,10 +29,12 @@ Friend Class Ui
             If f.GetType().Name = "MessageBoxForm" Then
                 Texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
-            ElseIf f.Modal AndAlso OnDialog IsNot Nothing Then
+            ElseIf f.Modal AndAlso OnDialog IsNot Nothing AndAlso seen.Add(f) Then
                 Dim d = OnDialog
                 OnDialog = Nothing
-                d(f)
+                ' Run from the dialog's message loop, so that this timer goes on answering the
+                ' dialogs that the action opens in turn.
+                f.BeginInvoke(Sub() d(f))
             End If
         Next
     End Sub
