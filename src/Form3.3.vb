@@ -634,7 +634,8 @@ Partial Public Class Form3
     Private Sub CB_M2datef3_CheckedChanged(sender As Object, e As EventArgs) Handles CB_M2datef3.CheckedChanged
         TB_M2date3.Enabled = CB_M2datef3.Checked
     End Sub
-    Private Sub CB_M1_TextChanged(sender As Object, e As EventArgs) Handles CB_M1.TextChanged
+    ' Mono's drop-down lists raise no TextChanged on a selection, so SelectedIndexChanged is handled too.
+    Private Sub CB_M1_TextChanged(sender As Object, e As EventArgs) Handles CB_M1.TextChanged, CB_M1.SelectedIndexChanged
 
         Dim Tcct As String = CB_M1.Text.Trim
         Dim I_r As Integer

@@ -564,7 +564,8 @@ Public Class Form_MeisMake
         Me.Close()
     End Sub
 
-    Private Sub COB_Ms_TextChanged(sender As Object, e As EventArgs) Handles COB_Ms.TextChanged
+    ' Mono's drop-down lists raise no TextChanged on a selection, so SelectedIndexChanged is handled too.
+    Private Sub COB_Ms_TextChanged(sender As Object, e As EventArgs) Handles COB_Ms.TextChanged, COB_Ms.SelectedIndexChanged
         If FmInit = True Then
             Return
         End If

@@ -1189,7 +1189,8 @@ Public Class Form_PrintM
     ''' <summary>
     ''' Takes the first entry whose name matches; the group is enabled even when none matches.
     ''' </summary>
-    Private Sub CB_Meis_TextChanged(sender As Object, e As EventArgs) Handles CB_Meis.TextChanged
+    ' Mono's drop-down lists raise no TextChanged on a selection, so SelectedIndexChanged is handled too.
+    Private Sub CB_Meis_TextChanged(sender As Object, e As EventArgs) Handles CB_Meis.TextChanged, CB_Meis.SelectedIndexChanged
         '選択されている明細データ名称から明細データに関する情報を取得
         Dim KsNam As String = Me.CB_Meis.Text.Trim
         Dim iSi As Integer

@@ -96,6 +96,26 @@ Friend Class Ui
         End If
     End Sub
 
+    ''' <summary>
+    ''' Runs an action that opens a print preview, and returns the sizes of the pages it shows.
+    ''' </summary>
+    Public Function Preview(action As Action) As List(Of Drawing.Size)
+        Dim pages As New List(Of Drawing.Size)
+        OnDialog = Sub(dlg As Form)
+                       Dim c = DirectCast(dlg, PrintPreviewDialog).PrintPreviewControl
+                       Dim f = GetType(PrintPreviewControl).GetField("page_infos", BindingFlags.NonPublic Or BindingFlags.Instance)
+                       For i = 1 To 100
+                           If f.GetValue(c) IsNot Nothing Then Exit For
+                           Application.DoEvents()
+                           Threading.Thread.Sleep(10)
+                       Next
+                       pages.AddRange(CType(f.GetValue(c), Drawing.Printing.PreviewPageInfo()).Select(Function(p) p.Image.Size))
+                       dlg.Close()
+                   End Sub
+        action()
+        Return pages
+    End Function
+
     ''' <summary>A file in the program's current folder.</summary>
     Public Shared Function DataPath(name As String) As String
         Return Path.Combine(Directory.GetCurrentDirectory(), name)
