@@ -374,15 +374,6 @@ Public Class Form_Print1
 
         SB_DataC() ' 分類単位の枚数計算
 
-        PageNo = 1
-        Po_Dno = 0
-        Po_Dtpoi = 0
-        ' This starts at the lowest category with data, searching no further than 5.
-        Do While Po_Dtpoi < 5 AndAlso Po_ipdt(Po_Dtpoi).dtus = False
-            Po_Dtpoi += 1
-        Loop
-        Po_Ddpoi = Po_ipdt(Po_Dtpoi).dtsp
-
         Po_Dtest = False
         If CB_Ptest.Checked = True Then
             Po_Dtest = True
@@ -392,6 +383,7 @@ Public Class Form_Print1
         ' 印刷を実行する
         Dim pd As New System.Drawing.Printing.PrintDocument()
         AddHandler pd.PrintPage, AddressOf PRO_A4
+        AddHandler pd.BeginPrint, AddressOf PR_PoInit
 
         Dim PreviewDialog1 As New PrintPreviewDialog()
         PreviewDialog1.Document = pd
@@ -403,14 +395,30 @@ Public Class Form_Print1
         PreviewDialog1.PrintPreviewControl.Columns = 2     ' 見開きページ数
         PreviewDialog1.PrintPreviewControl.Rows = 1 ' 縦に並べるページ数
 
+        SB_PrvPrint(PreviewDialog1)
         PreviewDialog1.ShowDialog()
 
         ' The handler is removed once the preview closes, so a later run does not attach a second
         ' one to the same page event.
         RemoveHandler pd.PrintPage, AddressOf PRO_A4
+        RemoveHandler pd.BeginPrint, AddressOf PR_PoInit
 
     End Sub
 
+
+    ''' <summary>
+    ''' Every run of the document, the preview's and a print from the preview, starts on the first page.
+    ''' </summary>
+    Private Sub PR_PoInit(sender As Object, e As Printing.PrintEventArgs)
+        PageNo = 1
+        Po_Dno = 0
+        Po_Dtpoi = 0
+        ' This starts at the lowest category with data, searching no further than 5.
+        Do While Po_Dtpoi < 5 AndAlso Po_ipdt(Po_Dtpoi).dtus = False
+            Po_Dtpoi += 1
+        Loop
+        Po_Ddpoi = Po_ipdt(Po_Dtpoi).dtsp
+    End Sub
 
     Private Sub SB_DataC()
         Dim Po_I As Integer

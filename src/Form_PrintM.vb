@@ -429,12 +429,11 @@ Public Class Form_PrintM
         End If
         ' Must run before previewing, since it fills PoData, PoDatac, PageNoT and PoJyurT.
         Call SB_PageChk()                   'データーの総ページ数の算出と改ページ指示データの配置作成
-        PageNo = 1
-        PoDatap = 0
         '印刷処理
         ppd = New System.Drawing.Printing.PrintDocument()
         '------印刷内容ルーチン登録　
         AddHandler ppd.PrintPage, AddressOf PRO_meis01
+        AddHandler ppd.BeginPrint, AddressOf PR_PoInit
         '-----印刷ダイアログ表示
         Dim ppdlg As New System.Windows.Forms.PrintPreviewDialog()
         ppdlg.Document = ppd                    'ppdに印刷対象文章の指定
@@ -447,9 +446,11 @@ Public Class Form_PrintM
         ppdlg.PrintPreviewControl.Rows = 1
 
         ' The preview shows two pages side by side at 25 % zoom.
+        SB_PrvPrint(ppdlg)
         ppdlg.ShowDialog()
         '-----印刷内容ルーチン登録の解除
         RemoveHandler ppd.PrintPage, AddressOf PRO_meis01
+        RemoveHandler ppd.BeginPrint, AddressOf PR_PoInit
     End Sub
 
     Private Sub PRO_meis01(sender As Object, e As Printing.PrintPageEventArgs)
@@ -509,7 +510,7 @@ Public Class Form_PrintM
         Dim TkikWd As System.Single         '規格の幅
         Dim TkikWd2 As System.Single        '規格の幅２段目
         ' Each call prints the next MPL_cout items from PoDatap. PageNo and PoDatap carry over
-        ' between pages, so SB_Pout01 resets them before each preview.
+        ' between pages, so PR_PoInit resets them at the start of each run.
         If PageNo <= PageNoT And PoDatap < PoDatac Then
             ' eof here means a valid "dout" layout was found; data rows print only then.
             If FU_PrjyohoC("dout", iRtn, Pjyho, PageSet) Then  '既定の罫線を作る
@@ -914,6 +915,14 @@ Public Class Form_PrintM
         Tfnt.Dispose()
         TfntU.Dispose()
 
+    End Sub
+
+    ''' <summary>
+    ''' Every run of the document, the preview's and a print from the preview, starts on the first page.
+    ''' </summary>
+    Private Sub PR_PoInit(sender As Object, e As Printing.PrintEventArgs)
+        PageNo = 1
+        PoDatap = 0
     End Sub
 
     Private Sub SB_PageChk()

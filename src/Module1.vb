@@ -847,6 +847,38 @@ Module Module1
         Pps.PaperSize = New Printing.PaperSize(Pps.PaperSize.PaperName, Pps.PaperSize.Height, Pps.PaperSize.Width)
         Pps.Landscape = False
     End Sub
+    ''' <summary>
+    ''' Mono's print preview leaves its print button without action, so there the button is given
+    ''' one: the document is rendered as the preview renders it, and those pages go to the current
+    ''' printer (Mono's printer pages place text in other units than its preview pages).
+    ''' </summary>
+    Public Sub SB_PrvPrint(ByVal Pdlg As PrintPreviewDialog)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        For Each Pctl As Control In Pdlg.Controls
+            If TypeOf Pctl Is ToolBar Then
+                AddHandler DirectCast(Pctl, ToolBar).ButtonClick,
+                    Sub(sender As Object, e As ToolBarButtonClickEventArgs)
+                        If DirectCast(Pctl, ToolBar).Buttons.IndexOf(e.Button) <> 0 Then Return
+                        Dim Wpc As Printing.PrintController = Pdlg.Document.PrintController
+                        Dim Wprv As New Printing.PreviewPrintController()
+                        Pdlg.Document.PrintController = Wprv
+                        Pdlg.Document.Print()
+                        Pdlg.Document.PrintController = Wpc
+                        Dim Wpages() As Printing.PreviewPageInfo = Wprv.GetPreviewPageInfo()
+                        Dim Wi As Integer = 0
+                        Dim Wdoc As New Printing.PrintDocument()
+                        Wdoc.DefaultPageSettings = Pdlg.Document.DefaultPageSettings
+                        AddHandler Wdoc.PrintPage,
+                            Sub(s As Object, pe As Printing.PrintPageEventArgs)
+                                pe.Graphics.DrawImage(Wpages(Wi).Image, pe.PageBounds)
+                                Wi += 1
+                                pe.HasMorePages = Wi < Wpages.Length
+                            End Sub
+                        Wdoc.Print()
+                    End Sub
+            End If
+        Next
+    End Sub
     Public Sub D_PrintfR(ByVal Pfno As Integer)
         Dim fpnm As String
         PF_LDatac = 0
