@@ -774,9 +774,12 @@ Partial Public Class Form3
                                     ' Saves the list positions, which SB_cbitemset restores
                                     ' through SelectedIndex.
                                     Module1.ED_ks(i_r - 1).Mip = DirectCast(con(0), ComboBox).SelectedIndex
+                                    ' The calculation compares cut lengths with the stock lengths shown.
+                                    Module1.ED_ks(i_r - 1).Mis = CShort(DirectCast(con(0), ComboBox).Text)
                                 Case 2
 
                                     Module1.ED_ks(i_r - 1).Mxp = DirectCast(con(0), ComboBox).SelectedIndex
+                                    Module1.ED_ks(i_r - 1).Mxs = CShort(DirectCast(con(0), ComboBox).Text)
                                 Case 3
                                     Module1.ED_ks(i_r - 1).Kik = DirectCast(con(0), ComboBox).Text.Trim
                             End Select

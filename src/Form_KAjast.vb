@@ -321,7 +321,7 @@ Public Class Form_KAjast
                     TForm.DGVMeis.Rows(Ci).Cells(SN12).Value = ""
                 End If
             Next
-            If Not ED_envd.PrO1 Then kG = CLng(Math.Round(.Dxx(Ppoi).Dtg / 1000, 0, MidpointRounding.ToEven))
+            If Not ED_envd.PrO1 Then kG = CLng(Math.Round(.Dxx(Ppoi).DtgA / 1000, 0, MidpointRounding.ToEven))
             ' DtgA always ends as kG times 1000, replacing the running sum built in the loop. Row
             ' 18, the total row, therefore shows whole units.
             .Dxx(Ppoi).DtgA = kG * 1000
@@ -555,7 +555,7 @@ Public Class Form_KAjast
                     End If
 
                 Next
-                If Not ED_envd.PrO1 Then kG = CLng(Math.Round(.Dxx(SelKeiP).Dtg / 1000, 0, MidpointRounding.ToEven))
+                If Not ED_envd.PrO1 Then kG = CLng(Math.Round(.Dxx(SelKeiP).DtgA / 1000, 0, MidpointRounding.ToEven))
                 .Dxx(SelKeiP).DtgA = kG * 1000
                 TForm.DGVMeis.Rows(18).Cells(SN12).Value = Format(.Dxx(SelKeiP).DtgA / 1000, "##,###,##0") & "㎏"
 

@@ -560,6 +560,11 @@ Public Class Form_MeisMake
 
     End Sub
 
+    ' As in 重量計算, the regroup check box is what 作成 reads through TDjyh.Sym.
+    Private Sub CB_MsKSr_CheckedChanged(sender As Object, e As EventArgs) Handles CB_MsKSr.CheckedChanged
+        TDjyh.Sym = CB_MsKSr.Checked
+    End Sub
+
     Private Sub BT_MsEnd_Click(sender As Object, e As EventArgs) Handles BT_MsEnd.Click
         Me.Close()
     End Sub

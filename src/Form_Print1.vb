@@ -981,6 +981,7 @@ Public Class Form_Print1
                     Po_Dtpoi += 1
                     For Po_Cry = Po_Dtpoi To 5
                         If Po_ipdt(Po_Cry).dtus = True Then
+                            Po_Dtpoi = Po_Cry
                             Po_Ddpoi = Po_ipdt(Po_Cry).dtsp
                             Po_Dno = 0
                             PageNo += 1

@@ -1,19 +1,6 @@
 ' Validation and stock calculation (Module2) on the shipped Dxxdata2.mst, and the message file.
 Public Class CalcTests
-    Implements IDisposable
-
-    Private ReadOnly u As New Ui()
-
-    Public Sub New()
-        Ui.Start(u)
-        u.Texts.Clear()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        u.Dispose()
-        Ui.Stop_()
-        KJtype = 1
-    End Sub
+    Inherits ProgramTest
 
     <Fact>
     Sub DtChk1_RefusesWhatTheGridMustNotTake()

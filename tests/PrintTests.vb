@@ -2,20 +2,10 @@ Imports System.IO
 
 ' 入力データ印刷 (Form_Print1), 明細書印刷 (Form_PrintM) and their layout files.
 Public Class PrintTests
-    Implements IDisposable
-
-    Private ReadOnly u As New Ui()
-    Private ReadOnly m As mainapp
+    Inherits ProgramTest
 
     Public Sub New()
-        m = Ui.Start(u)
-        DataF_RedSet(Ui.DataPath("sample.ksd"))
-        u.Texts.Clear()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        u.Dispose()
-        Ui.Stop_()
+        LoadSample()
     End Sub
 
     Private Function InputPrint(Optional a4 As Boolean = True, Optional byCategory As Boolean = False, Optional test As Boolean = False) As List(Of Drawing.Size)

@@ -5,7 +5,7 @@ Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-Friend Class Ui
+Public Class Ui
     Implements IDisposable
 
     Public ReadOnly Texts As New List(Of String)
@@ -34,7 +34,15 @@ Friend Class Ui
                 OnDialog = Nothing
                 ' Run from the dialog's message loop, so that this timer goes on answering the
                 ' dialogs that the action opens in turn.
-                f.BeginInvoke(Sub() d(f))
+                f.BeginInvoke(Sub()
+                                  Try
+                                      d(f)
+                                  Catch ex As Exception
+                                      ' A failed check closes the dialog; Run reports it.
+                                      If Failure Is Nothing Then Failure = ex
+                                      f.Close()
+                                  End Try
+                              End Sub)
             End If
         Next
     End Sub
@@ -52,6 +60,9 @@ Friend Class Ui
     End Sub
 
     ''' <summary>Runs a private event handler or method of the program, as its control would.</summary>
+    ''' <summary>The first failure inside a dialog's action, rethrown by Run.</summary>
+    Private Shared Failure As Exception
+
     Public Shared Function Run(target As Object, name As String, ParamArray args() As Object) As Object
         Dim t As Type = If(TypeOf target Is Type, DirectCast(target, Type), target.GetType())
         Dim m = t.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static)
@@ -60,6 +71,12 @@ Friend Class Ui
             Return m.Invoke(If(TypeOf target Is Type, Nothing, target), args)
         Catch ex As TargetInvocationException
             Throw ex.InnerException
+        Finally
+            If Failure IsNot Nothing Then
+                Dim ex = Failure
+                Failure = Nothing
+                Throw New Exception("in a dialog: " & ex.Message, ex)
+            End If
         End Try
     End Function
 
@@ -72,13 +89,15 @@ Friend Class Ui
     ''' Starts the program's main form (its default instance, which the modules use) in a new
     ''' folder holding copies of the shipped data files, as the program starts from its own folder.
     ''' </summary>
-    Public Shared Function Start(Optional ByVal ui As Ui = Nothing) As mainapp
-        Dim dir = Path.Combine(Path.GetTempPath(), "kiri" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        For Each f In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory)
-            If {".txt", ".mst", ".ini", ".pfd", ".ksd"}.Contains(Path.GetExtension(f)) Then File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
-        Directory.SetCurrentDirectory(dir)
+    Public Shared Function Start(Optional ByVal ui As Ui = Nothing, Optional ByVal sameFolder As Boolean = False) As mainapp
+        If Not sameFolder Then
+            Dim dir = Path.Combine(Path.GetTempPath(), "kiri" & Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(dir)
+            For Each f In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory)
+                If {".txt", ".mst", ".ini", ".pfd", ".ksd"}.Contains(Path.GetExtension(f)) Then File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
+            Next
+            Directory.SetCurrentDirectory(dir)
+        End If
         Stop_()
         Dim own = ui Is Nothing
         If own Then ui = New Ui()
@@ -116,8 +135,56 @@ Friend Class Ui
         Return pages
     End Function
 
+    ''' <summary>Answers the next file dialog with these files of the program's folder.</summary>
+    Public Sub AnswerFiles(ParamArray names() As String)
+        OnDialog = Sub(f As Form)
+                       Dim box = f.Controls.OfType(Of ComboBox)().First(Function(c) Not c.Text.Contains("(*"))
+                       box.Text = If(names.Length = 1, DataPath(names(0)), String.Join(" ", names.Select(Function(n) """" & n & """")))
+                       f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                   End Sub
+    End Sub
+
+    ''' <summary>Types a value into a grid cell and leaves it, as a user does.</summary>
+    Public Shared Sub Type(g As DataGridView, row As Integer, col As String, text As String)
+        g.CurrentCell = g.Rows(row).Cells(col)
+        ' The grid is painted before a user types, which the program's handlers count on.
+        g.Refresh()
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+        g.CurrentCell = g.Rows(row).Cells(If(g.Columns(col).Index = 0, 1, 0))
+    End Sub
+
+    ''' <summary>Presses Enter in a text box of a form that handles its keys.</summary>
+    Public Shared Sub Enter(handler As Object, box As TextBox, text As String, Optional method As String = "AllControl_Text")
+        box.Text = text
+        Run(handler, method, box, New KeyPressEventArgs(ControlChars.Cr))
+    End Sub
+
     ''' <summary>A file in the program's current folder.</summary>
     Public Shared Function DataPath(name As String) As String
         Return Path.Combine(Directory.GetCurrentDirectory(), name)
     End Function
+End Class
+
+''' <summary>Starts the program in a fresh data folder for each test, and ends it after.</summary>
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+
+    Protected ReadOnly u As New Ui()
+    Protected m As mainapp
+
+    Protected Sub New()
+        m = Ui.Start(u)
+        u.Texts.Clear()
+    End Sub
+
+    ''' <summary>Loads the sample file's three lines (categories 1 and 2) as 読込 does.</summary>
+    Protected Sub LoadSample()
+        DataF_RedSet(Ui.DataPath("sample.ksd"))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        u.Dispose()
+        Ui.Stop_()
+    End Sub
 End Class

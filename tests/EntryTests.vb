@@ -1,0 +1,66 @@
+' Typing lines into the grid, and フォーム入力 (Form2).
+Public Class EntryTests
+    Inherits ProgramTest
+
+    <Fact>
+    Sub Grid_TypedLine_GetsItsStockAndWeight_BadValuesAreRefused()
+        Dim g = m.DataGridView1
+        Ui.Type(g, 0, "Ckei", "13")
+        Ui.Type(g, 0, "Csiz", "3000")
+        Ui.Type(g, 0, "Chns", "10")
+        Assert.Equal({"6,000", "5", "2", "", "", "", "29.85"}, Enumerable.Range(4, 7).Select(Function(i) CStr(g.Rows(0).Cells(i).Value)).ToArray())
+        Assert.Empty(u.Texts)
+        ' A new cut length recalculates the line.
+        Ui.Type(g, 0, "Csiz", "7000")
+        Assert.Equal("7,000", g.Rows(0).Cells("Ctz1").Value)
+        Ui.Type(g, 1, "Ckei", "7")
+        Assert.Equal("入力された径は計算データに有りません！", u.Last)
+        Ui.Type(g, 1, "Ckei", "x")
+        Assert.StartsWith("数値として認識できません！", u.Last)
+    End Sub
+
+    Private Sub FormInput(action As Action(Of Form2))
+        u.OnDialog = Sub(f As Form)
+                         action(DirectCast(f, Form2))
+                         f.Close()
+                     End Sub
+        Ui.Run(m, "TSMI_FormInp_Click")
+    End Sub
+
+    <Fact>
+    Sub FormInput_AddsLines_AndInsertsAtAChosenPosition()
+        LoadSample()
+        FormInput(Sub(f)
+                      Ui.Enter(f, f.TB_kei, "16")
+                      Ui.Enter(f, f.TB_siz, "4500")
+                      Ui.Enter(f, f.TB_hsu, "2")
+                      ' Insert before line 1.
+                      u.Answers.Enqueue(DialogResult.Yes)
+                      Ui.Enter(f, f.TB_dpoi, "1")
+                      Ui.Enter(f, f.TB_kei, "19")
+                      Ui.Enter(f, f.TB_siz, "5000")
+                      Ui.Enter(f, f.TB_hsu, "4")
+                  End Sub)
+        Dim g = m.DataGridView1
+        Assert.Equal(6, g.RowCount)
+        Assert.Equal({"19", "5000", "5,000", "4", "45.00"}, {g.Rows(0).Cells("Ckei").Value, g.Rows(0).Cells("Csiz").Value, g.Rows(0).Cells("Ctz1").Value, g.Rows(0).Cells("Ctz2").Value, g.Rows(0).Cells("Cjyur").Value})
+        Assert.Equal({"16", "4,500", "2", "14.04"}, {g.Rows(4).Cells("Ckei").Value, g.Rows(4).Cells("Ctz1").Value, g.Rows(4).Cells("Ctz2").Value, g.Rows(4).Cells("Cjyur").Value})
+    End Sub
+
+    <Fact>
+    Sub FormInput_ChecksLikeTheGrid()
+        FormInput(Sub(f)
+                      Ui.Enter(f, f.TB_kei, "7")
+                      Assert.Equal("入力された径は計算データに有りません！", u.Last)
+                      Ui.Enter(f, f.TB_kei, "")
+                      Ui.Enter(f, f.TB_hsu, "3")
+                      Assert.Equal("径が入力されていません！", u.Last)
+                      Ui.Enter(f, f.TB_kei, "13")
+                      Ui.Enter(f, f.TB_hsu, "3")
+                      Assert.Equal("切寸法が入力されていません！", u.Last)
+                      Ui.Enter(f, f.TB_dpoi, "9")
+                      Assert.Equal("指定された位置にデータが有りません！", u.Last)
+                  End Sub)
+        Assert.Equal(1, m.DataGridView1.RowCount)
+    End Sub
+End Class
