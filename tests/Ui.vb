@@ -138,8 +138,9 @@ Public Class Ui
     ''' <summary>Answers the next file dialog with these files of the program's folder.</summary>
     Public Sub AnswerFiles(ParamArray names() As String)
         OnDialog = Sub(f As Form)
+                       ' Full paths: Mono's dialog opens in the folder it last showed.
                        Dim box = f.Controls.OfType(Of ComboBox)().First(Function(c) Not c.Text.Contains("(*"))
-                       box.Text = If(names.Length = 1, DataPath(names(0)), String.Join(" ", names.Select(Function(n) """" & n & """")))
+                       box.Text = If(names.Length = 1, DataPath(names(0)), String.Join(" ", names.Select(Function(n) """" & DataPath(n) & """")))
                        f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
                    End Sub
     End Sub
