@@ -574,8 +574,9 @@ Public Class mainapp
     Private Sub vsBar_VisibleChanged(sender As Object, e As EventArgs)
         ' Whenever the grid hides its vertical scroll bar, it is put back at the right edge, 2
         ' pixels shorter than the client area, and shown again. The bar therefore stays visible
-        ' for any row count. Mono's DataGridView hides the bar again on every paint, so there
-        ' showing it again would repaint without end and starve the window's input.
+        ' for any row count. Under Mono, whose DataGridView hides the bar again on every paint,
+        ' showing it again would repaint without end and starve the window's input, so there it
+        ' is left hidden.
         If vsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
             ' データの行数によってスクロールバーが隠れて出てしまうことも考慮してみる
             Const BodderWidth As Integer = 2
