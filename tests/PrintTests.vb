@@ -28,7 +28,9 @@ Public Class PrintTests
         Dim b5 = InputPrint(a4:=False)
         Assert.Equal(1, b5.Count)
         Assert.True(b5(0).Width > b5(0).Height)
-        ' The sample has categories 1 and 2: one page each.
+        ' The sample has categories 1 and 2: one page each, and so have 1 and 3.
+        Assert.Equal(2, InputPrint(byCategory:=True).Count)
+        m.DataGridView1.Rows(1).Cells("Cbun").Value = "3"
         Assert.Equal(2, InputPrint(byCategory:=True).Count)
         Assert.Equal(1, InputPrint(test:=True).Count)
         Assert.Empty(u.Texts)
