@@ -57,6 +57,9 @@ Module Module1
     Public ED_envmd() As T_ENVMD
     Public ED_envmdc As Integer = 0
 
+    ''' <summary>True when running under Mono, whose Windows Forms and GDI+ differ in places.</summary>
+    Public ReadOnly US_Mono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+
     Public US_Envf As Boolean = False
     Public US_EnvBunf As Boolean = False
 
@@ -815,7 +818,7 @@ Module Module1
     ''' millimetres with this factor; elsewhere they already are, and it is 1.
     ''' </summary>
     Public Function FU_MesMm(ByVal Pgr As Graphics) As Single
-        If Type.GetType("Mono.Runtime") Is Nothing Then Return 1
+        If Not US_Mono Then Return 1
         Return 25.4F / Pgr.DpiX
     End Function
     ''' <summary>
@@ -827,7 +830,7 @@ Module Module1
                           ByVal Prc As RectangleF, Optional ByVal Pfmt As StringFormat = Nothing)
         Dim k As Single = 1
         Dim Wunit As GraphicsUnit = Pgr.PageUnit
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Wunit = GraphicsUnit.Millimeter Then
+        If US_Mono AndAlso Wunit = GraphicsUnit.Millimeter Then
             k = Pgr.DpiX / 25.4F * Pgr.PageScale
             Pgr.PageUnit = GraphicsUnit.Pixel
         End If
@@ -843,7 +846,7 @@ Module Module1
     ''' landscape page gets its paper turned instead.
     ''' </summary>
     Public Sub SB_PgLand(ByVal Pps As Printing.PageSettings)
-        If Type.GetType("Mono.Runtime") Is Nothing OrElse Not Pps.Landscape Then Return
+        If Not US_Mono OrElse Not Pps.Landscape Then Return
         Pps.PaperSize = New Printing.PaperSize(Pps.PaperSize.PaperName, Pps.PaperSize.Height, Pps.PaperSize.Width)
         Pps.Landscape = False
     End Sub
@@ -853,7 +856,7 @@ Module Module1
     ''' printer (Mono's printer pages place text in other units than its preview pages).
     ''' </summary>
     Public Sub SB_PrvPrint(ByVal Pdlg As PrintPreviewDialog)
-        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        If Not US_Mono Then Return
         For Each Pctl As Control In Pdlg.Controls
             If TypeOf Pctl Is ToolBar Then
                 AddHandler DirectCast(Pctl, ToolBar).ButtonClick,

@@ -577,7 +577,7 @@ Public Class mainapp
         ' for any row count. Under Mono, whose DataGridView hides the bar again on every paint,
         ' showing it again would repaint without end and starve the window's input, so there it
         ' is left hidden.
-        If vsBar.Visible = False AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
+        If vsBar.Visible = False AndAlso Not US_Mono Then
             ' データの行数によってスクロールバーが隠れて出てしまうことも考慮してみる
             Const BodderWidth As Integer = 2
             vsBar.Location = New Point(DataGridView1.ClientRectangle.Width - vsBar.Width, 0)
