@@ -80,11 +80,6 @@ Public Class Ui
         End Try
     End Function
 
-    ''' <summary>A private field of a form.</summary>
-    Public Shared Function Field(target As Object, name As String) As Object
-        Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target)
-    End Function
-
     ''' <summary>
     ''' Starts the program's main form (its default instance, which the modules use) in a new
     ''' folder holding copies of the shipped data files, as the program starts from its own folder.
@@ -156,9 +151,9 @@ Public Class Ui
     End Sub
 
     ''' <summary>Presses Enter in a text box of a form that handles its keys.</summary>
-    Public Shared Sub Enter(handler As Object, box As TextBox, text As String, Optional method As String = "AllControl_Text")
+    Public Shared Sub Enter(handler As Object, box As TextBox, text As String)
         box.Text = text
-        Run(handler, method, box, New KeyPressEventArgs(ControlChars.Cr))
+        Run(handler, "AllControl_Text", box, New KeyPressEventArgs(ControlChars.Cr))
     End Sub
 
     ''' <summary>A file in the program's current folder.</summary>
