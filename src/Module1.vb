@@ -507,7 +507,7 @@ Module Module1
                 Array.Sort(Pfnm)
             End If
 
-            Dim rf As String = System.IO.Path.GetFileName([of].FileNames(0))
+            Dim rf As String = System.IO.Path.GetFileName(Pfnm(0))
 
             tD = System.IO.Directory.GetParent(Pfnm(0))
             tdS = tD.ToString

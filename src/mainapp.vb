@@ -151,6 +151,7 @@ Public Class mainapp
         If DataGridView1.RowCount > 1 Then
             Dim Fret As Boolean = EmesO(30, 1)
             If Fret = False Then
+                F_loadinit = False
                 Exit Sub
             End If
         End If
@@ -172,8 +173,8 @@ Public Class mainapp
             Else
                 DataGridView1.CurrentCell = DataGridView1(1, BF_Rowp - 1)
             End If
+            LB_Fname.Text = FRW_Fname
         End If
-        LB_Fname.Text = FRW_Fname
         F_loadinit = False
     End Sub
     Private Sub TSMI_Read_s_Click(sender As Object, e As EventArgs) Handles TSMI_Read_s.Click
@@ -182,6 +183,7 @@ Public Class mainapp
         If DataGridView1.RowCount > 1 Then
             Dim Fret As Boolean = EmesO(30, 1)
             If Fret = False Then
+                F_loadinit = False
                 Exit Sub
             End If
         End If
@@ -206,8 +208,8 @@ Public Class mainapp
             Else
                 DataGridView1.CurrentCell = DataGridView1(1, BF_Rowp - 1)
             End If
+            LB_Fname.Text = FRW_Fname
         End If
-        LB_Fname.Text = FRW_Fname
         F_loadinit = False
     End Sub
     Private Sub TSMI_Read_add_Click(sender As Object, e As EventArgs) Handles TSMI_Read_add.Click

@@ -22,6 +22,17 @@ Public Class FileTests
         u.Answers.Enqueue(DialogResult.No)
         Ui.Run(m, "TSMI_Read_Click")
         Assert.Equal("16", m.DataGridView1.Rows(0).Cells("Ckei").Value)
+        ' After いいえ the grid still checks and calculates what is typed.
+        Ui.Type(m.DataGridView1, 0, "Csiz", "3000")
+        Ui.Type(m.DataGridView1, 0, "Chns", "10")
+        Assert.Equal("46.80", m.DataGridView1.Rows(0).Cells("Cjyur").Value)
+        Ui.Type(m.DataGridView1, 1, "Ckei", "99")
+        Assert.Equal("入力された径は計算データに有りません！", u.Last)
+        ' A cancelled dialog leaves the file name as it was.
+        u.Answers.Enqueue(DialogResult.Yes)
+        u.OnDialog = Sub(f As Form) f.Close()
+        Ui.Run(m, "TSMI_Read_Click")
+        Assert.Equal("新規データ作業中", m.LB_Fname.Text)
         u.Answers.Enqueue(DialogResult.Yes)
         u.AnswerFiles("sample.ksd")
         Ui.Run(m, "TSMI_Read_Click")
@@ -40,6 +51,9 @@ Public Class FileTests
         u.AnswerFiles("sample.ksd", "b.ksd")
         Ui.Run(m, "TSMI_Read_s_Click")
         Assert.Equal(7, m.DataGridView1.RowCount)
+        ' The label names the file that 上書き保存 writes: the first in name order.
+        Assert.Equal(Ui.DataPath("b.ksd"), FRW_PFname)
+        Assert.Equal("b.ksd", m.LB_Fname.Text)
         u.AnswerFiles("b.ksd")
         Ui.Run(m, "TSMI_Read_add_Click")
         Assert.Equal(7, m.DataGridView1.RowCount)
