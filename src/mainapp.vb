@@ -48,6 +48,7 @@ Public Class mainapp
 #End Region
     Private Sub CB_M_Kiginp_CheckedChanged(sender As Object, e As EventArgs) Handles CB_M_Kiginp.CheckedChanged
         BF_Movf = True
+        Dag_SCf = True
         Dim Kr As Integer = DataGridView1.CurrentRow.Index
         Dim Cc As Integer = DataGridView1.CurrentCell.ColumnIndex
         If CB_M_Kiginp.Checked Then
@@ -55,7 +56,8 @@ Public Class mainapp
             MV_kigf = True
         Else
             ' With mark input off, a cursor on Ckig (column 0) moves to Ckei so it does not rest
-            ' on a read-only cell. BF_Movf keeps the grid handlers from validating this move.
+            ' on a read-only cell. BF_Movf keeps the grid handlers from validating this move, and
+            ' Dag_SCf keeps SelectionChanged from taking it for the last key's move.
             If DataGridView1.CurrentCell.ColumnIndex = 0 Then Cc = 1
 
             DataGridView1.Columns("Ckig").ReadOnly = True
@@ -63,11 +65,13 @@ Public Class mainapp
         End If
         DataGridView1.CurrentCell = DataGridView1(Cc, Kr)
         BF_Movf = False
+        Dag_SCf = False
         DataGridView1.Focus()
     End Sub
     Private Sub CB_M_buninp_CheckedChanged(sender As Object, e As EventArgs) Handles CB_M_buninp.CheckedChanged
         If F_loadinit Then Exit Sub
         BF_Movf = True
+        Dag_SCf = True
         Dim Kr As Integer = DataGridView1.CurrentRow.Index
         Dim Cc As Integer = DataGridView1.CurrentCell.ColumnIndex
         If CB_M_buninp.Checked Then
@@ -81,6 +85,7 @@ Public Class mainapp
         End If
         DataGridView1.CurrentCell = DataGridView1(Cc, Kr)
         BF_Movf = False
+        Dag_SCf = False
         DataGridView1.Focus()
     End Sub
     Private Sub 新規作成ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 新規作成ToolStripMenuItem.Click

@@ -19,6 +19,19 @@ Public Class EntryTests
         Assert.StartsWith("数値として認識できません！", u.Last)
     End Sub
 
+    <Fact>
+    Sub Grid_TickingMarkInput_LeavesTheCursorOnTheNewRow()
+        Dim g = m.DataGridView1
+        Ui.Type(g, 0, "Ckei", "13")
+        Ui.Type(g, 0, "Csiz", "3000")
+        Ui.Type(g, 0, "Chns", "10")
+        ' As after Return through to the next line.
+        g.CurrentCell = g.Rows(1).Cells("Ckei")
+        Ui.Run(m, "DgvTextc_PreviewKeyDown", g, New PreviewKeyDownEventArgs(Keys.Enter))
+        m.CB_M_Kiginp.Checked = True
+        Assert.Equal({1, g.Columns("Ckei").Index}, {g.CurrentCell.RowIndex, g.CurrentCell.ColumnIndex})
+    End Sub
+
     Private Sub FormInput(action As Action(Of Form2))
         u.OnDialog = Sub(f As Form)
                          action(DirectCast(f, Form2))
