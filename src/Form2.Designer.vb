@@ -172,7 +172,7 @@ Partial Class Form2
         'Form2
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = If(US_Mono, System.Windows.Forms.AutoScaleMode.None, System.Windows.Forms.AutoScaleMode.Font)
         Me.ClientSize = New System.Drawing.Size(530, 103)
         Me.Controls.Add(Me.Btn_end)
         Me.Controls.Add(Me.Label1)

@@ -1946,7 +1946,7 @@ Partial Class Form3
         'Form3
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = If(US_Mono, System.Windows.Forms.AutoScaleMode.None, System.Windows.Forms.AutoScaleMode.Font)
         Me.ClientSize = New System.Drawing.Size(590, 460)
         Me.Controls.Add(Me.ButCan)
         Me.Controls.Add(Me.ButReg)

@@ -111,7 +111,7 @@ Partial Class Form_Jkeisan
         'Form_Jkeisan
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 20.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = If(US_Mono, System.Windows.Forms.AutoScaleMode.None, System.Windows.Forms.AutoScaleMode.Font)
         Me.ClientSize = New System.Drawing.Size(378, 134)
         Me.Controls.Add(Me.BT_end)
         Me.Controls.Add(Me.BT_keis)

@@ -382,7 +382,7 @@ Partial Class Form_KAjast
         'Form_KAjast
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 18.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = If(US_Mono, System.Windows.Forms.AutoScaleMode.None, System.Windows.Forms.AutoScaleMode.Font)
         Me.ClientSize = New System.Drawing.Size(473, 499)
         Me.Controls.Add(Me.GB_Siz)
         Me.Controls.Add(Me.GB_AllKei)

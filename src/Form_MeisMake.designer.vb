@@ -531,7 +531,7 @@ Partial Class Form_MeisMake
         'Form_MeisMake
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 20.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = If(US_Mono, System.Windows.Forms.AutoScaleMode.None, System.Windows.Forms.AutoScaleMode.Font)
         Me.ClientSize = New System.Drawing.Size(762, 556)
         Me.Controls.Add(Me.BT_MsEnd)
         Me.Controls.Add(Me.BT_MsPrint)

@@ -246,7 +246,7 @@ Partial Class Form_Print1
         'Form_Print1
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 20.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = If(US_Mono, System.Windows.Forms.AutoScaleMode.None, System.Windows.Forms.AutoScaleMode.Font)
         Me.ClientSize = New System.Drawing.Size(408, 178)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.CB_Ptest)

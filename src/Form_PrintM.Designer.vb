@@ -544,7 +544,7 @@ Partial Class Form_PrintM
         'Form_PrintM
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 20.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = If(US_Mono, System.Windows.Forms.AutoScaleMode.None, System.Windows.Forms.AutoScaleMode.Font)
         Me.ClientSize = New System.Drawing.Size(662, 292)
         Me.Controls.Add(Me.BT_Pend)
         Me.Controls.Add(Me.Label1)

@@ -60,7 +60,7 @@ Partial Class Form_verinf
         'Form_verinf
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 20.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = If(US_Mono, System.Windows.Forms.AutoScaleMode.None, System.Windows.Forms.AutoScaleMode.Font)
         Me.ClientSize = New System.Drawing.Size(338, 177)
         Me.Controls.Add(Me.LB_lst1)
         Me.Controls.Add(Me.LinkLb1)

@@ -452,7 +452,7 @@ Partial Class mainapp
         'mainapp
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 20.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = If(US_Mono, System.Windows.Forms.AutoScaleMode.None, System.Windows.Forms.AutoScaleMode.Font)
         Me.ClientSize = New System.Drawing.Size(924, 555)
         Me.Controls.Add(Me.PBox_sy)
         Me.Controls.Add(Me.LB_Fname)

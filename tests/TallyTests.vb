@@ -59,6 +59,9 @@ Public Class TallyTests
         ED_envd.Sclisf(1) = True
         ED_envd.Sclisf(2) = True
         Statement(Sub(mk)
+                      ' The window shows every length row and the weight row, as designed.
+                      Assert.True(mk.DGVMeis.Bottom <= mk.ClientSize.Height)
+                      Assert.Equal(mk.DGVMeis.RowCount, mk.DGVMeis.DisplayedRowCount(False))
                       Assert.Equal("5本", Cell(mk, 13, 6000))
                       Assert.Equal("1本", Cell(mk, 10, 3500))
                       Assert.Equal("64㎏", CStr(mk.DGVMeis.Rows(18).Cells(Dxx_chk(22) * 2).Value))
@@ -136,6 +139,8 @@ Public Class TallyTests
                        k.RB_S5.Checked = c.Item1 = 5
                        Ui.Run(k, "BT_KGo_Click")
                        Assert.Equal("5", k.DGVAjust.Rows(5).Cells(0).Value)
+                       Assert.Equal(k.DGVAjust.RowCount, k.DGVAjust.DisplayedRowCount(False))
+                       Assert.True(k.BT_KsaSet.Top >= k.DGVAjust.Bottom)
                        Ui.Type(k.DGVAjust, 5, "Cinp", c.Item2)
                        Assert.Equal(c.Item3, k.DGVAjust.Rows(5).Cells(1).Value)
                        Ui.Run(k, "BT_KsaSet_Click")
