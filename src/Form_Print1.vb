@@ -296,8 +296,9 @@ Public Class Form_Print1
         Dim Po_pgsp As New Printing.PageSettings
         Dim Po_pgset As New System.Windows.Forms.PageSetupDialog
         For Each Pa4_pf In PrintDocument1.PrinterSettings.PaperSizes
-            ' Mono reports every paper of a CUPS printer as Custom, so the paper name is compared too.
-            If Pa4_pf.Kind = PoRawK OrElse (Pa4_pf.Kind = Printing.PaperKind.Custom AndAlso Pa4_pf.PaperName.StartsWith(PoRawK.ToString())) Then
+            ' Mono reports every paper of a CUPS printer as Custom, so the paper name is compared too;
+            ' PaperKind.B5 is JIS B5, which CUPS names "B5 (JIS)".
+            If Pa4_pf.Kind = PoRawK OrElse (Pa4_pf.Kind = Printing.PaperKind.Custom AndAlso Pa4_pf.PaperName.Replace(" (JIS)", "") = PoRawK.ToString()) Then
                 Po_pgsp.PaperSize = Pa4_pf
                 Exit For
             End If
@@ -312,8 +313,8 @@ Public Class Form_Print1
         SB_PgLand(Po_pgsp)
         ' Bounds is in hundredths of an inch, and this converts it to millimetres. For example,
         ' 1169 becomes 296.9 mm.
-        PoPagH = Po_pgsp.Bounds.Height / 100 * 25.4F
-        PoPagW = Po_pgsp.Bounds.Width / 100 * 25.4F
+        PoPagH = FU_PgBounds(Po_pgsp).Height / 100 * 25.4F
+        PoPagW = FU_PgBounds(Po_pgsp).Width / 100 * 25.4F
 
         ' The "marg" values come back in Pobf(1) to (4) as top, bottom, left, right. Margins are
         ' Integer, so fractional values are rounded.
@@ -741,6 +742,7 @@ Public Class Form_Print1
         Dim dra1 = e.Graphics
         dra1.PageUnit = System.Drawing.GraphicsUnit.Millimeter
         dra1.PageScale = 1
+        SB_PgDpi(dra1)
 
         Dim objFont As New System.Drawing.Font("メイリオ", 10, Drawing.GraphicsUnit.Point)
 

@@ -460,6 +460,7 @@ Public Class Form_PrintM
         Dim PrintSz As System.Drawing.Graphics = e.Graphics
         PrintSz.PageUnit = GraphicsUnit.Millimeter   '座標単位
         PrintSz.PageScale = 1.0!                     '縮尺率
+        SB_PgDpi(PrintSz)
         Dim eof As Boolean                           'データ印刷状況変数
         Dim iRtn As Integer                         'Pjyo検索Pono
         Dim Pjyho() As System.Single     '異常定義変数
@@ -475,8 +476,8 @@ Public Class Form_PrintM
 
         ' Bounds are in hundredths of an inch; dividing by 100 and multiplying by 25.4 gives
         ' millimetres to match PageUnit. An A4 width of 827 becomes about 210.1 mm.
-        Dim PageHght As System.Single = PageSet.Bounds.Height / 100 * 25.4! 'Ｂ　Bodo size tate （Bounds)
-        Dim PageWidt As System.Single = PageSet.Bounds.Width / 100 * 25.4!  'Ｗ Whidth Yoko    (Bounds)
+        Dim PageHght As System.Single = FU_PgBounds(PageSet).Height / 100 * 25.4! 'Ｂ　Bodo size tate （Bounds)
+        Dim PageWidt As System.Single = FU_PgBounds(PageSet).Width / 100 * 25.4!  'Ｗ Whidth Yoko    (Bounds)
 
 
         eof = False

@@ -851,6 +851,22 @@ Module Module1
         Pps.Landscape = False
     End Sub
     ''' <summary>
+    ''' Mono renders every page as a preview: a bitmap of the paper in hundredths of an inch whose
+    ''' Graphics reports the screen's DPI, so there the page is scaled for what is drawn in
+    ''' millimetres to come out at its size.
+    ''' </summary>
+    Public Sub SB_PgDpi(ByVal Pgr As Graphics)
+        If US_Mono Then Pgr.ScaleTransform(100 / Pgr.DpiX, 100 / Pgr.DpiY)
+    End Sub
+    ''' <summary>
+    ''' The whole paper, as .NET's PageSettings.Bounds gives it; Mono's Bounds leaves the margins out.
+    ''' (There SB_PgLand has already turned a landscape paper.)
+    ''' </summary>
+    Public Function FU_PgBounds(ByVal Pps As Printing.PageSettings) As Rectangle
+        If Not US_Mono Then Return Pps.Bounds
+        Return New Rectangle(0, 0, Pps.PaperSize.Width, Pps.PaperSize.Height)
+    End Function
+    ''' <summary>
     ''' Mono's print preview leaves its print button without action, so there the button is given
     ''' one: the document is rendered as the preview renders it, and those pages go to the current
     ''' printer (Mono's printer pages place text in other units than its preview pages).

@@ -8,8 +8,12 @@ Public Class PrintTests
         LoadSample()
     End Sub
 
-    Private Function InputPrint(Optional a4 As Boolean = True, Optional byCategory As Boolean = False, Optional test As Boolean = False) As List(Of Drawing.Size)
+    ''' <summary>Lines per page of the last input data print.</summary>
+    Private linesPerPage As Integer
+
+    Private Function InputPrint(Optional a4 As Boolean = True, Optional byCategory As Boolean = False, Optional test As Boolean = False) As List(Of Drawing.Bitmap)
         Using f As New Form_Print1()
+            AddHandler f.Disposed, Sub() linesPerPage = CInt(GetType(Form_Print1).GetField("PageOc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
             f.Owner = m
             f.Show()
             f.RB_PLa4.Checked = a4
@@ -20,14 +24,30 @@ Public Class PrintTests
         End Using
     End Function
 
+    ''' <summary>The lowest row of a page that holds ink, in millimetres from the top.</summary>
+    Private Shared Function InkBottom(b As Drawing.Bitmap) As Double
+        For y = b.Height - 1 To 0 Step -1
+            For x = 0 To b.Width - 1
+                If b.GetPixel(x, y).A > 0 AndAlso b.GetPixel(x, y).R < 128 Then Return y * 0.254
+            Next
+        Next
+        Return 0
+    End Function
+
     <Fact>
     Sub InputData_A4PortraitAndB5Landscape_ByCategory_AndTestPrint()
         Dim a4 = InputPrint()
         Assert.Equal(1, a4.Count)
         Assert.True(a4(0).Height > a4(0).Width)
+        ' The lines fill the whole A4 page down to its bottom margin, 287 mm.
+        Assert.Equal(52, linesPerPage)
+        Assert.InRange(InkBottom(InputPrint(test:=True)(0)), 280, 287)
         Dim b5 = InputPrint(a4:=False)
         Assert.Equal(1, b5.Count)
-        Assert.True(b5(0).Width > b5(0).Height)
+        ' JIS B5 (182 x 257 mm), landscape; hundredths of an inch.
+        Assert.InRange(b5(0).Width * 0.254, 256, 258)
+        Assert.InRange(b5(0).Height * 0.254, 181, 184)
+        Assert.Equal(28, linesPerPage)
         ' The sample has categories 1 and 2: one page each, and so have 1 and 3.
         Assert.Equal(2, InputPrint(byCategory:=True).Count)
         m.DataGridView1.Rows(1).Cells("Cbun").Value = "3"
@@ -53,9 +73,9 @@ Public Class PrintTests
 
     Private title As String
 
-    Private Function Statement(way As Integer, Optional heading As String = "加工帳") As List(Of Drawing.Size)
+    Private Function Statement(way As Integer, Optional heading As String = "加工帳") As List(Of Drawing.Bitmap)
         ED_envd.MPL_way = way
-        Dim pages As New List(Of Drawing.Size)
+        Dim pages As New List(Of Drawing.Bitmap)
         Using mk As New Form_MeisMake()
             mk.Owner = m
             mk.Show()

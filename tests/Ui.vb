@@ -111,10 +111,11 @@ Public Class Ui
     End Sub
 
     ''' <summary>
-    ''' Runs an action that opens a print preview, and returns the sizes of the pages it shows.
+    ''' Runs an action that opens a print preview, and returns the pages it shows (in hundredths
+    ''' of an inch).
     ''' </summary>
-    Public Function Preview(action As Action) As List(Of Drawing.Size)
-        Dim pages As New List(Of Drawing.Size)
+    Public Function Preview(action As Action) As List(Of Drawing.Bitmap)
+        Dim pages As New List(Of Drawing.Bitmap)
         OnDialog = Sub(dlg As Form)
                        Dim c = DirectCast(dlg, PrintPreviewDialog).PrintPreviewControl
                        Dim f = GetType(PrintPreviewControl).GetField("page_infos", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -123,7 +124,7 @@ Public Class Ui
                            Application.DoEvents()
                            Threading.Thread.Sleep(10)
                        Next
-                       pages.AddRange(CType(f.GetValue(c), Drawing.Printing.PreviewPageInfo()).Select(Function(p) p.Image.Size))
+                       pages.AddRange(CType(f.GetValue(c), Drawing.Printing.PreviewPageInfo()).Select(Function(p) New Drawing.Bitmap(p.Image)))
                        dlg.Close()
                    End Sub
         action()
