@@ -13,14 +13,15 @@ Public Class PrintTests
 
     Private Function InputPrint(Optional a4 As Boolean = True, Optional byCategory As Boolean = False, Optional test As Boolean = False) As List(Of Drawing.Bitmap)
         Using f As New Form_Print1()
-            AddHandler f.Disposed, Sub() linesPerPage = CInt(GetType(Form_Print1).GetField("PageOc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
             f.Owner = m
             f.Show()
             f.RB_PLa4.Checked = a4
             f.RB_PLb5.Checked = Not a4
             f.CB_Bunr.Checked = byCategory
             f.CB_Ptest.Checked = test
-            Return u.Preview(Sub() Ui.Run(f, "BT_Print_Click"))
+            Dim pages = u.Preview(Sub() Ui.Run(f, "BT_Print_Click"))
+            linesPerPage = CInt(GetType(Form_Print1).GetField("PageOc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+            Return pages
         End Using
     End Function
 
