@@ -66,9 +66,11 @@ Public Class Form2
                         WW_tabn = True
                     Else
                         ' The key filter admits only digits and MaxLength is 5, so typed values
-                        ' are at most 99999.
-                        WW_ig = Integer.Parse(WW_dt)     '整数化
-                        If WW_ig > LAST_lpp Then
+                        ' are at most 99999; pasted text passes no filter, so it is parsed
+                        ' without throwing.
+                        If Not Integer.TryParse(WW_dt, WW_ig) Then     '整数化
+                            EmesO(10, 0)  '数値として認識できない
+                        ElseIf WW_ig > LAST_lpp Then
                             EmesO(9, 0)   '該当なし
                         Else
                             Dim WW_R As MsgBoxResult = MsgBox(WW_dt & "の位置からの追加入力で良いですか？", _
@@ -125,9 +127,9 @@ Public Class Form2
 
                     If Wtabn = True Then        '途中tabに相当する
                         ' All three numeric fields are checked again here, not only the one just
-                        ' entered.
+                        ' entered, and the line is calculated from what they read now.
                         If F_DtChk() Then    '次のフィールドの計算実行
-                            Keisan_Finp(NY_kei, NY_siz, NY_hns)
+                            Keisan_Finp(CInt(TB_kei.Text), CInt(TB_siz.Text), CInt(TB_hsu.Text))
                             'DGV記録処理
                             If ChB_kin.Checked Then
                                 WW_dt = TB_kg.Text.Trim()

@@ -72,7 +72,7 @@ Partial Public Class Form3
         ' order.
         If ItmNo = 0 Then
             msgr = MsgBox("この径を未使用としても良いですか？", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "径未使用の確認")
-            If msgr = MsgBoxResult.Ok Then
+            If msgr = MsgBoxResult.No Then
                 Act_Ctrl.Focus()
             End If
 
@@ -86,11 +86,9 @@ Partial Public Class Form3
 
                 '
                 fid_ctrls = Me.Controls.Find(Sctrnam, True)
-                If fid_ctrls.Length > 0 Then
-                    ' Both texts must parse as integers. An empty or non-numeric partner makes
-                    ' Integer.Parse throw.
-                    UNTval = Integer.Parse(Act_cb.Text)
-                    Maxval = Integer.Parse(fid_ctrls(0).Text)
+                ' Both texts must parse as integers; an empty or non-numeric box leaves the order
+                ' unchecked.
+                If fid_ctrls.Length > 0 AndAlso Integer.TryParse(Act_cb.Text, UNTval) AndAlso Integer.TryParse(fid_ctrls(0).Text, Maxval) Then
                     ' The "1" box must stay strictly below its "2" partner, so equal values are
                     ' rejected too. For example, 13 against 13 raises message 45.
                     If UNTval >= Maxval Then
@@ -103,9 +101,7 @@ Partial Public Class Form3
                 Sctrnam = UNTnam.Substring(0, 7) & Replace(UNTnam, "2", "1", 8)
                 '
                 fid_ctrls = Me.Controls.Find(Sctrnam, True)
-                If fid_ctrls.Length > 0 Then
-                    UNTval = Integer.Parse(Act_cb.Text)
-                    Maxval = Integer.Parse(fid_ctrls(0).Text)
+                If fid_ctrls.Length > 0 AndAlso Integer.TryParse(Act_cb.Text, UNTval) AndAlso Integer.TryParse(fid_ctrls(0).Text, Maxval) Then
                     ' This is the mirror rule: the "2" box must stay strictly above its "1"
                     ' partner.
                     If UNTval <= Maxval Then
@@ -122,8 +118,8 @@ Partial Public Class Form3
     End Sub
 
     Private Sub AllControl_CobBox_LostF(sender As Object, e As EventArgs) Handles Me.LostFocus
-        '
-        Dim Act_Ctrl As Control = Me.ActiveControl
+        ' The box that lost focus is the sender; ActiveControl is already the next one.
+        Dim Act_Ctrl As Control = CType(sender, Control)
         Dim Act_Nam As String = Act_Ctrl.Name
         Dim Acw_str As String
         Dim msgr As MsgBoxResult

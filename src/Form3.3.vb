@@ -349,6 +349,7 @@ Partial Public Class Form3
         fmt.Alignment = StringAlignment.Center
 
         e.Graphics.DrawString(TabControl1.TabPages(e.Index).Text, TabControl1.Font, bcolor, hitRect, fmt)
+        fcolor.Dispose() : bcolor.Dispose() : fmt.Dispose()
 
     End Sub
 
@@ -410,10 +411,9 @@ Partial Public Class Form3
                     I_t = 0
                     For I_r = 0 To ED_envmdc - 1
 
-                        ' Every entry whose name equals the trimmed combo text is removed. Because
-                        ' I_t only counts the kept entries, the new count stays right even if no
-                        ' name matches exactly.
-                        If Not wtemp(I_r).mds = Tcct Then
+                        ' Every entry whose trimmed name equals the trimmed combo text is removed,
+                        ' as CB_M1_TextChanged matches them; I_t counts the kept entries.
+                        If Not wtemp(I_r).mds.Trim = Tcct Then
                             ED_envmd(I_t).flg = True
                             ED_envmd(I_t).mds = wtemp(I_r).mds
                             ED_envmd(I_t).tit = wtemp(I_r).tit
@@ -425,6 +425,8 @@ Partial Public Class Form3
                     Next
 
                     ED_envmdc = I_t
+                    ' One heading always remains, as in Tab_M1_set.
+                    If ED_envmdc < 2 Then BT_M1del.Enabled = False
 
                     Module1.Env_midsrw(2)
                     CB_M1.Items.Remove(Tcct)
@@ -510,7 +512,6 @@ Partial Public Class Form3
                 ElseIf TB_M104.Text = "" Then
                     TB_M104.Focus()
                 End If
-                TB_M102.Focus()
 
 
             End If
@@ -675,10 +676,13 @@ Partial Public Class Form3
             Module1.EmesO(48, 0)
             e.Cancel = True
         Else
-            Dim tm As Integer = Integer.Parse(TB_M2pagc.Text)
+            Dim tm As Integer
             ' Values outside 5 to 8 are allowed only after confirmation. For example, 4 or 9 asks
-            ' first, while 6 passes silently.
-            If tm < 5 OrElse tm > 8 Then
+            ' first, while 6 passes silently. Pasted text passes the key filter and is refused.
+            If Not Integer.TryParse(TB_M2pagc.Text, tm) Then
+                Module1.EmesO(10, 0)
+                e.Cancel = True
+            ElseIf tm < 5 OrElse tm > 8 Then
                 If MsgBox("１ページに印刷する径数はこの値で良いですか？" + vbNewLine + "適切な値は５～８がお勧めです。" _
                           , MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "変更値の再確認") = MsgBoxResult.No Then
                     e.Cancel = True

@@ -384,6 +384,7 @@ Public Class Form_MeisMake
         ' SelectedIndex below therefore does not redraw the grid a second time.
         FmInit = True
         If Not IP_datac(32) Then
+            FmInit = False
             Return
         End If
         Dim ITEMTABLE As DataGridView = mainapp.DataGridView1
@@ -403,7 +404,7 @@ Public Class Form_MeisMake
         Call M2_Hs2()  ''Ｓｒ
         Badf = M2_Hs3() ''集計
         ' The grid and category list are refreshed only when M2_Hs3 returns False. The buttons
-        ' below are enabled either way.
+        ' below work on a tally, so they stay off until one has been made.
         If Badf = False Then
             ''径長集計
             If TDjyh.Sym = True Then
@@ -457,10 +458,10 @@ Public Class Form_MeisMake
         End If
 
         ' 各計算結果の帳票出力
-        BT_MsRcal.Enabled = True
+        BT_MsRcal.Enabled = BSdata_Poi >= 0
         ' Printing stays disabled, and message 54 is shown, unless ED_envmdc is above 0.
         If ED_envmdc > 0 Then
-            BT_MsPrint.Enabled = True
+            BT_MsPrint.Enabled = BSdata_Poi >= 0
         Else
             BT_MsPrint.Enabled = False
             Call EmesO(54, 0)
@@ -550,11 +551,14 @@ Public Class Form_MeisMake
                 ''使用可能
                 If BSdata(Pdpoi).ajsf = True Then
                     Me.DGVMeis.Columns(kcol + 1).Visible = True
+                Else
+                    Me.DGVMeis.Columns(kcol + 1).Visible = False
                 End If
 
             Else
-                ' Only the 集計値 column is hidden for an unused diameter.
+                ' Both columns are hidden for an unused diameter.
                 Me.DGVMeis.Columns(kcol).Visible = False
+                Me.DGVMeis.Columns(kcol + 1).Visible = False
             End If
         Next
 

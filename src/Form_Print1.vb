@@ -331,6 +331,7 @@ Public Class Form_Print1
         If FU_PrjyohoC("font", poj, Po_bufp, Po_pgsp) Then
             PFont_nm = PF_LData(poj)(1)
             PFont_sz = Po_bufp(2)
+            objFont.Dispose()
             objFont = New System.Drawing.Font(PFont_nm, PFont_sz)
         End If
 
@@ -356,6 +357,7 @@ Public Class Form_Print1
             SB_Doutpcs(poj, objFont, Po_pgsp.Margins.Left) ' データ出力始点の初期化
         Else
             MsgBox("定義ファイルのdataに誤りがあるため印刷できません！", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "印刷処理の中止") '
+            objFont.Dispose()
             Exit Sub
         End If
         objFont.Dispose()
@@ -403,6 +405,8 @@ Public Class Form_Print1
         ' one to the same page event.
         RemoveHandler pd.PrintPage, AddressOf PRO_A4
         RemoveHandler pd.BeginPrint, AddressOf PR_PoInit
+        PreviewDialog1.Dispose()
+        pd.Dispose()
 
     End Sub
 
@@ -768,6 +772,7 @@ Public Class Form_Print1
         Dim Po_Fsz As Integer
         If FU_PrjyohoC("font", Po_poj, Po_bufpsp, Po_pgsp) Then
             Po_Fsz = Po_bufpsp(2)
+            objFont.Dispose()
             objFont = New System.Drawing.Font(PF_LData(Po_poj)(Index_dfon), Po_Fsz)
         End If
 
@@ -912,9 +917,10 @@ Public Class Form_Print1
                         Po_bnr = 0
                         Po_DT1 = Po_DataGV.Rows(Po_i1).Cells("Cbun").Value
 
-                        ' A blank category is treated as 0, matching the grouping count.
-                        If Po_DT1 <> "" Then
-                            Po_bnr = Integer.Parse(Po_DT1)
+                        ' A blank category is treated as 0 and one that is no number as -1, which
+                        ' matches no category, as in the grouping count.
+                        If Po_DT1 <> "" AndAlso Not Integer.TryParse(Po_DT1.Trim(), Po_bnr) Then
+                            Po_bnr = -1
                         End If
 
                         If Po_bnr = Po_Dtpoi Then  ' *** その分類の行が有れば ***
@@ -1002,6 +1008,7 @@ Public Class Form_Print1
             e.HasMorePages = bflg2
 
         End If
+        objFont.Dispose() : pen.Dispose() : Po_StrF.Dispose()
 
     End Sub
 #End Region

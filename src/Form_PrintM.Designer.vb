@@ -298,9 +298,7 @@ Partial Class Form_PrintM
         Me.TB_Dt32.Name = "TB_Dt32"
         Me.TB_Dt32.Size = New System.Drawing.Size(26, 27)
         Me.TB_Dt32.TabIndex = 13
-        Me.TB_Dt32.TabStop = False
         Me.TB_Dt32.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.TB_Dt32.UseSystemPasswordChar = True
         Me.TB_Dt32.WordWrap = False
         '
         'TB_Dt23

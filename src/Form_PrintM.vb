@@ -451,6 +451,8 @@ Public Class Form_PrintM
         '-----印刷内容ルーチン登録の解除
         RemoveHandler ppd.PrintPage, AddressOf PRO_meis01
         RemoveHandler ppd.BeginPrint, AddressOf PR_PoInit
+        ppdlg.Dispose()
+        ppd.Dispose()
     End Sub
 
     Private Sub PRO_meis01(sender As Object, e As Printing.PrintPageEventArgs)
@@ -499,8 +501,9 @@ Public Class Form_PrintM
             itx = CInt(Pjyho(2))
             ' Element 1 of the matched "font" entry is the family name; CInt rounds the size to a
             ' whole point.
+            Tfnt.Dispose() : TfntU.Dispose()
             Tfnt = New System.Drawing.Font(PF_LData(iRtn)(1), itx)
-            TfntU = New System.Drawing.Font(PF_LData(iRtn)(1), itx)
+            TfntU = New System.Drawing.Font(PF_LData(iRtn)(1), itx, FontStyle.Underline)
             FontSizeMm2 = CType(Tfnt.SizeInPoints, Single) * 0.35277778!
         End If
         Dim Tbru As System.Drawing.Brush = System.Drawing.Brushes.Black
@@ -915,6 +918,7 @@ Public Class Form_PrintM
         End If
         Tfnt.Dispose()
         TfntU.Dispose()
+        TPen.Dispose()
 
     End Sub
 

@@ -383,8 +383,8 @@ Module Module1
                             strBuilder.Append(.tit.Trim & ",")
                             strBuilder.Append(.lb1.Trim & ",")
                             strBuilder.Append(.lb2.Trim)
+                            sr.WriteLine(strBuilder.ToString)
                         End If
-                        sr.WriteLine(strBuilder.ToString)
 
                     End With
                 Next
@@ -548,6 +548,7 @@ Module Module1
 
         Dim sr As StreamReader
         sr = New StreamReader(Pfnm, System.Text.Encoding.GetEncoding("Shift-JIS"))
+        Try
         While sr.Peek() <> -1
 
             ln = sr.ReadLine()
@@ -562,7 +563,9 @@ Module Module1
             inD += 1
 
         End While
+        Finally
         sr.Close()
+        End Try
 
     End Sub
     Public Sub DataF_RedSet(ByRef Pfnm As String)
@@ -580,6 +583,7 @@ Module Module1
 
         ' TextFieldParser skips blank lines, so the first non-blank line is the header and every
         ' later line is a grid row.
+        Try
         While Not tf.EndOfData
 
             currentRow = tf.ReadFields()
@@ -591,8 +595,9 @@ Module Module1
             Igno += 1
 
         End While
-
+        Finally
         tf.Close()
+        End Try
     End Sub
 
     Private Sub ReadD_HedSet(ByVal Pibf() As String)
@@ -796,6 +801,9 @@ Module Module1
                                     tdXX = "," & wrd.Replace(",", "")
                             End Select
                             strBuilder.Append(tdXX)
+                        ElseIf j = 10 Then
+                            ' An empty column 10 keeps its extra comma too.
+                            strBuilder.Append(",")
                         End If
                         ' Every column is followed by a comma, so each data line ends with one.
                         strBuilder.Append(",")

@@ -268,6 +268,8 @@ Module Module3
                 Exit For
             End If
         Next
+        ' A diameter beyond the last one of the table has no entry either.
+        If sl = ED_ks_cc Then ercheck = True
 
 
         If ercheck = False Then
@@ -479,7 +481,7 @@ Module Module3
                                     End If
                                 Next
                             End If
-                        ElseIf Sdata(sl).Dxx > .Ipd(1) Then
+                        ElseIf Sdata(sl).Dxx > .Ipd(0) Then
                             Exit For
                         End If
                     Next

@@ -47,6 +47,7 @@ Public Class mainapp
     Private Dag_SCf As Boolean = False
 #End Region
     Private Sub CB_M_Kiginp_CheckedChanged(sender As Object, e As EventArgs) Handles CB_M_Kiginp.CheckedChanged
+        If F_loadinit Then Exit Sub
         BF_Movf = True
         Dag_SCf = True
         Dim Kr As Integer = DataGridView1.CurrentRow.Index
@@ -292,7 +293,7 @@ Public Class mainapp
                     Dim fns() As String = FRW_Fname.Split(".")
                     Dim fns1() As String = fns(0).Split("_")
                     Dim wk01 As Integer
-                    If Integer.TryParse(fns1(1), wk01) Then
+                    If fns1.Length > 1 AndAlso Integer.TryParse(fns1(1), wk01) Then
                         wk01 += 1
                         File_name = fns1(0) & "_" & wk01.ToString("D") & ".ksd"
                     Else
@@ -697,10 +698,14 @@ Umove_Ok:
                         Exit Select
                     Case "Cbun"
                         If Not String.IsNullOrEmpty(Strv) Then
-                            ' Integer.Parse relies on DgvTextc_KeyPress letting only the digits 1
-                            ' to 5 into this one-character column.
-                            Dim ix1 As Integer = Integer.Parse(Strv)
-                            If Not ED_envd.Sclisf(ix1) Then
+                            ' DgvTextc_KeyPress lets only the digits 1 to 5 into this one-character
+                            ' column, but pasted text passes no key filter: it is refused as no
+                            ' number (10) or, past 5, as a category not in use (8).
+                            Dim ix1 As Integer
+                            If Not Integer.TryParse(Strv, ix1) Then
+                                EmesO(10, 0)
+                                e.Cancel = True
+                            ElseIf ix1 > 5 OrElse Not ED_envd.Sclisf(ix1) Then
                                 EmesO(8, 0)
                                 e.Cancel = True
                             End If

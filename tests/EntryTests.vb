@@ -32,6 +32,15 @@ Public Class EntryTests
         Assert.Equal({1, g.Columns("Ckei").Index}, {g.CurrentCell.RowIndex, g.CurrentCell.ColumnIndex})
     End Sub
 
+    <Fact>
+    Sub Grid_PastedCategory_IsRefusedWithAMessage()
+        m.CB_M_buninp.Checked = True
+        Ui.Type(m.DataGridView1, 0, "Cbun", "x")
+        Assert.StartsWith("数値として認識できません！", u.Last)
+        Ui.Type(m.DataGridView1, 0, "Cbun", "9")
+        Assert.StartsWith("使用しない分類が入力されました！", u.Last)
+    End Sub
+
     Private Sub FormInput(action As Action(Of Form2))
         u.OnDialog = Sub(f As Form)
                          action(DirectCast(f, Form2))
@@ -44,7 +53,9 @@ Public Class EntryTests
     Sub FormInput_AddsLines_AndInsertsAtAChosenPosition()
         LoadSample()
         FormInput(Sub(f)
-                      Ui.Enter(f, f.TB_kei, "16")
+                      ' A box changed and left without Enter counts as it reads when the line is done.
+                      Ui.Enter(f, f.TB_kei, "13")
+                      f.TB_kei.Text = "16"
                       Ui.Enter(f, f.TB_siz, "4500")
                       Ui.Enter(f, f.TB_hsu, "2")
                       ' Insert before line 1.
@@ -73,6 +84,9 @@ Public Class EntryTests
                       Assert.Equal("切寸法が入力されていません！", u.Last)
                       Ui.Enter(f, f.TB_dpoi, "9")
                       Assert.Equal("指定された位置にデータが有りません！", u.Last)
+                      ' Pasted text passes no key filter.
+                      Ui.Enter(f, f.TB_dpoi, "x")
+                      Assert.StartsWith("数値として認識できません！", u.Last)
                   End Sub)
         Assert.Equal(1, m.DataGridView1.RowCount)
     End Sub

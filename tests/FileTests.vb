@@ -79,6 +79,8 @@ Public Class FileTests
     <Fact>
     Sub SavedFormat_ReadsBackToTheSameGrid()
         LoadSample()
+        ' A line without its weight keeps its category in place.
+        m.DataGridView1.Rows(0).Cells("Cjyur").Value = Nothing
         Dim rows = Function() Enumerable.Range(0, 3).Select(Function(r) String.Join("|", Enumerable.Range(0, 12).Select(Function(c) CStr(m.DataGridView1.Rows(r).Cells(c).Value)))).ToArray()
         Dim shown = rows()
         DataF_Write(Ui.DataPath("out.ksd"), Ui.DataPath(""), "out.ksd")

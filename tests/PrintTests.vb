@@ -53,6 +53,9 @@ Public Class PrintTests
         Assert.Equal(2, InputPrint(byCategory:=True).Count)
         m.DataGridView1.Rows(1).Cells("Cbun").Value = "3"
         Assert.Equal(2, InputPrint(byCategory:=True).Count)
+        ' A category that is no number is left out, as in the page count.
+        m.DataGridView1.Rows(1).Cells("Cbun").Value = "x"
+        Assert.Equal(1, InputPrint(byCategory:=True).Count)
         Assert.Equal(1, InputPrint(test:=True).Count)
         Assert.Empty(u.Texts)
     End Sub
@@ -85,6 +88,8 @@ Public Class PrintTests
                              Dim p = DirectCast(pm, Form_PrintM)
                              p.CB_Meis.SelectedIndex = p.CB_Meis.Items.IndexOf(heading)
                              title = p.TB_Mtitle.Text
+                             ' The third date's month is shown and reached with Tab like the others.
+                             Assert.True(p.TB_Dt32.TabStop And Not p.TB_Dt32.UseSystemPasswordChar)
                              pages = u.Preview(Sub() Ui.Run(p, "BT_Pgo_Click"))
                              p.Close()
                          End Sub

@@ -22,7 +22,17 @@ Public Class SettingsTests
         Settings(Sub(f)
                      f.RB_tzj3.Checked = True
                      f.TB_Cpnm.Text = "Test Co"
-                     f.TB_M2pagc.Text = "6"
+                     f.CHB_kgi.Checked = True
+                     ' Pasted text passes no key filter.
+                     f.TabControl1.SelectedTab = f.TabPage6
+                     f.ActiveControl = f.TB_M2pagc
+                     f.TB_M2pagc.Text = "x"
+                     Try
+                         Assert.False(f.ValidateChildren())
+                     Finally
+                         f.TB_M2pagc.Text = "6"
+                     End Try
+                     Assert.StartsWith("数値として認識できません！", u.Last)
                      f.RB_M2kt.Checked = True
                      Ui.Run(f, "ButReg_Click")
                  End Sub)
@@ -31,6 +41,9 @@ Public Class SettingsTests
         Assert.Equal(3, KJtype)
         Assert.Equal(6, ED_envd.MPL_cout)
         Assert.Equal(2, ED_envd.MPL_way)
+        ' Mark input registered: the main window starts with it, the cursor in the mark column.
+        Assert.True(m.CB_M_Kiginp.Checked)
+        Assert.Equal(0, m.DataGridView1.CurrentCell.ColumnIndex)
         ' Once registered, the start no longer asks for settings.
         Assert.DoesNotContain(u.Texts, Function(t) t.StartsWith("利用を始める前に"))
         Settings(Sub(f) Assert.True(f.RB_tzj3.Checked))
@@ -58,6 +71,14 @@ Public Class SettingsTests
                      f.CB_M1.SelectedIndex = 1
                      u.Answers.Enqueue(DialogResult.Yes)
                      Ui.Run(f, "BT_M1del_Click")
+                     ' A name typed with a space around it is deleted too.
+                     Ui.Run(f, "BT_M1add_Click")
+                     f.TB_M101.Text = "足場 " : f.TB_M104.Text = "x"
+                     Ui.Run(f, "BT_M1reg_Click")
+                     f.CB_M1.SelectedIndex = 2
+                     u.Answers.Enqueue(DialogResult.Yes)
+                     Ui.Run(f, "BT_M1del_Click")
+                     Assert.Equal(2, f.CB_M1.Items.Count)
                  End Sub)
         Assert.Equal({"加工帳,加工明細,工事名,図面番号", "鉄骨,鉄骨明細書,工事名,番号"},
                      File.ReadAllLines(Ui.DataPath("envmids.ini"), Text.Encoding.GetEncoding("Shift-JIS")))
@@ -81,6 +102,15 @@ Public Class SettingsTests
                      Assert.Equal("最大値は最小値より大きくしてください！", u.Last)
                      Ui.Run(f, "BT_KzReg_Click")
                      Assert.Contains("D13 : 9000 / 6000", u.Last)
+                     ' A grade symbol not in the list is asked about when its box is left.
+                     pick(f.Cb_kz043, 0)
+                     f.Cb_kz043.Text = "SD999"
+                     ' Its LostFocus comes when the next box is already active.
+                     f.ActiveControl = f.Cb_kz041
+                     u.Answers.Enqueue(DialogResult.No)
+                     Ui.Run(f, "AllControl_CobBox_LostF", f.Cb_kz043, EventArgs.Empty)
+                     Assert.StartsWith("本当に SD999", u.Last)
+                     pick(f.Cb_kz043, 1)
                      pick(f.Cb_kz042, 16)
                      pick(f.Cb_kz041, 6)
                      Ui.Run(f, "BT_KzReg_Click")

@@ -85,6 +85,18 @@ Public Class TallyTests
                   End Sub, Sub(mk) mk.CB_MsKSr.Checked = True)
     End Sub
 
+    <Fact>
+    Sub Statement_LineInError_IsReported_AndLeavesAdjustAndPrintOff()
+        LoadSample()
+        ' D57 is beyond every diameter of the stock data.
+        m.DataGridView1.Rows(1).Cells("Ckei").Value = "57"
+        Statement(Sub(mk)
+                      Assert.StartsWith("径が入力エラーのままです。", u.Last)
+                      Assert.False(mk.BT_MsRcal.Enabled)
+                      Assert.False(mk.BT_MsPrint.Enabled)
+                  End Sub)
+    End Sub
+
     Private Sub Adjust(action As Action(Of Form_MeisMake, Form_KAjast))
         LoadSample()
         Statement(Sub(mk)
@@ -94,6 +106,30 @@ Public Class TallyTests
                                    End Sub
                       Ui.Run(mk, "BT_MsRcal_Click")
                   End Sub)
+    End Sub
+
+    <Fact>
+    Sub Adjust_AllData_ThenACategory_ShowsNoAdjustedColumns()
+        LoadSample()
+        ED_envd.Scls = True
+        ED_envd.Sclisf(1) = True
+        ED_envd.Sclisf(2) = True
+        Statement(Sub(mk)
+                      u.OnDialog = Sub(f As Form)
+                                       Dim k = DirectCast(f, Form_KAjast)
+                                       k.RB_S1.Checked = True
+                                       Ui.Run(k, "BT_KGo_Click")
+                                       k.TB_Pars.Text = "110"
+                                       Ui.Run(k, "BT_AKGo_Click")
+                                       f.Close()
+                                   End Sub
+                      Ui.Run(mk, "BT_MsRcal_Click")
+                      Assert.True(mk.DGVMeis.Columns(Dxx_chk(22) * 2 + 1).Visible)
+                      ' Category 2 holds D22 only and is not adjusted.
+                      mk.COB_Ms.SelectedIndex = 2
+                      Assert.False(mk.DGVMeis.Columns(Dxx_chk(22) * 2 + 1).Visible)
+                      Assert.False(mk.DGVMeis.Columns(Dxx_chk(13) * 2 + 1).Visible)
+                  End Sub, Sub(mk) mk.CB_MsBunr.Checked = True)
     End Sub
 
     <Fact>
