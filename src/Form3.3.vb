@@ -678,7 +678,8 @@ Partial Public Class Form3
         Else
             Dim tm As Integer
             ' Values outside 5 to 8 are allowed only after confirmation. For example, 4 or 9 asks
-            ' first, while 6 passes silently. Pasted text passes the key filter and is refused.
+            ' first, while 6 passes silently. Pasted text, which the key filter never sees, is
+            ' refused as no number.
             If Not Integer.TryParse(TB_M2pagc.Text, tm) Then
                 Module1.EmesO(10, 0)
                 e.Cancel = True
