@@ -127,9 +127,9 @@ Public Class Form2
 
                     If Wtabn = True Then        '途中tabに相当する
                         ' All three numeric fields are checked again here, not only the one just
-                        ' entered, and the line is calculated from what they read now.
+                        ' entered, and F_DtChk remembers what they read now for the calculation.
                         If F_DtChk() Then    '次のフィールドの計算実行
-                            Keisan_Finp(CInt(TB_kei.Text), CInt(TB_siz.Text), CInt(TB_hsu.Text))
+                            Keisan_Finp(NY_kei, NY_siz, NY_hns)
                             'DGV記録処理
                             If ChB_kin.Checked Then
                                 WW_dt = TB_kg.Text.Trim()
@@ -244,15 +244,17 @@ Public Class Form2
                 If DT_Chk1(CInt(WW_int), WW_fnm) = False Then
                     F_DtChk = False
                 Else
+                    NY_kei = WW_int
                     WW_Fld = TB_siz
                     If Integer.TryParse(TB_siz.Text, WW_int) Then
                         WW_fnm = "TB_siz"
                         If DT_Chk1(CInt(WW_int), WW_fnm) = False Then
                             F_DtChk = False
                         Else
+                            NY_siz = WW_int
                             WW_Fld = TB_hsu
                             If Integer.TryParse(TB_hsu.Text, WW_int) Then
-                                WW_fnm = "TB_hsu" : If DT_Chk1(CInt(WW_int), WW_fnm) = False Then F_DtChk = False
+                                WW_fnm = "TB_hsu" : If DT_Chk1(CInt(WW_int), WW_fnm) = False Then F_DtChk = False Else NY_hns = WW_int
                             Else
                                 WW_err = 10
                             End If
