@@ -297,7 +297,7 @@ Partial Public Class Form3
 
     Private Sub ButReg_Click(sender As Object, e As EventArgs) Handles ButReg.Click
 
-        If Module1.F_WTest("envdata.ini") Then
+        If Module1.F_WTest(CF_env1) Then
 
 
             ' The controls must be copied into ED_envd before D_W_Envd writes it. The dialog
@@ -396,7 +396,7 @@ Partial Public Class Form3
             Nst += vbCrLf + "ラベル名称１　 : " + TB_M103.Text.Trim
             Nst += vbCrLf + "ラベル名称２　 : " + TB_M104.Text.Trim
 
-            If F_WTest("envmids.ini") Then
+            If F_WTest(CF_env2) Then
 
                 If MsgBox(Nst, MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "削除の再確認") = MsgBoxResult.Yes Then
 
@@ -446,7 +446,7 @@ Partial Public Class Form3
 
         W_samc = -1
 
-        If Module1.F_WTest("envmids.ini") Then
+        If Module1.F_WTest(CF_env2) Then
 
             ' The name and label 2 are required. Label 1 and the title may be empty.
             If (Not TB_M101.Text = "") And (Not TB_M104.Text = "") Then
@@ -765,7 +765,7 @@ Partial Public Class Form3
         Next
 
         If Tex = "" Then
-            If Module1.F_WTest("Dxxdata2.mst") Then
+            If Module1.F_WTest(CF_Nm1) Then
 
                 For i_r = 1 To Module1.ED_ks_cc
 

@@ -344,8 +344,8 @@ Public Class Form_MeisMake
     End Sub
 
     Private Sub DGVMeis_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles DGVMeis.RowPostPaint
-        ' The row 0 pass also labels the two header bands in the top-left corner. The y offset of
-        ' 19 is one band of 18 plus the 1 px offset.
+        ' The row 0 pass also labels the two header bands in the top-left corner, the second one
+        ' band below the first.
         If e.RowIndex = 0 Then
             '呼び文字列
             Dim rec As New Rectangle(1, 1, DGVMeis.RowHeadersWidth - 4, DGVMeis.Rows(e.RowIndex).Height)
@@ -353,7 +353,7 @@ Public Class Form_MeisMake
                  DGVMeis.RowHeadersDefaultCellStyle.Font, rec, DGVMeis.RowHeadersDefaultCellStyle.ForeColor,
                  TextFormatFlags.VerticalCenter Or TextFormatFlags.Right)
 
-            rec = New Rectangle(1, 19, DGVMeis.RowHeadersWidth - 4, DGVMeis.Rows(e.RowIndex).Height)
+            rec = New Rectangle(1, 1 + columnHeaderrRowHeight, DGVMeis.RowHeadersWidth - 4, DGVMeis.Rows(e.RowIndex).Height)
             TextRenderer.DrawText(e.Graphics, "規　格",
                  DGVMeis.RowHeadersDefaultCellStyle.Font, rec, DGVMeis.RowHeadersDefaultCellStyle.ForeColor,
                  TextFormatFlags.VerticalCenter Or TextFormatFlags.Right)

@@ -410,8 +410,8 @@ Public Class Form_PrintM
         PageSet.Margins.Left = 15           '余白（綴じしろ）
         ' PoLandS True gives a landscape page, with items as rows and lengths across.
         PageSet.Landscape = PoLandS
-        ' RawKind 9 is PaperKind.A4, used for both orientations.
-        PageSet.PaperSize.RawKind = 9
+        ' A4 for both orientations.
+        PageSet.PaperSize.RawKind = PaperKind.A4
         SB_PgLand(PageSet)
 
         ' A valid "marg" entry replaces the default left margin of 15 and sets all four margins.

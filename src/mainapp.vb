@@ -56,10 +56,10 @@ Public Class mainapp
             DataGridView1.Columns("Ckig").ReadOnly = False
             MV_kigf = True
         Else
-            ' With mark input off, a cursor on Ckig (column 0) moves to Ckei so it does not rest
-            ' on a read-only cell. BF_Movf keeps the grid handlers from validating this move, and
+            ' With mark input off, a cursor on Ckig moves to Ckei so it does not rest on a
+            ' read-only cell. BF_Movf keeps the grid handlers from validating this move, and
             ' Dag_SCf keeps SelectionChanged from taking it for the last key's move.
-            If DataGridView1.CurrentCell.ColumnIndex = 0 Then Cc = 1
+            If Cc = MV_kigp Then Cc = MV_keip
 
             DataGridView1.Columns("Ckig").ReadOnly = True
             MV_kigf = False
@@ -103,9 +103,9 @@ Public Class mainapp
                 FN_Rfile_Set("", 1)
                 DataGridView1.Rows.Clear()
                 If MV_kigf = True Then
-                    DataGridView1.CurrentCell = DataGridView1(0, 0)
+                    DataGridView1.CurrentCell = DataGridView1(MV_kigp, 0)
                 Else
-                    DataGridView1.CurrentCell = DataGridView1(1, 0)
+                    DataGridView1.CurrentCell = DataGridView1(MV_keip, 0)
                 End If
                 LB_Fname.Text = Cd_Newf
             End If
@@ -175,9 +175,9 @@ Public Class mainapp
             ' the loaded data, in Ckig or Ckei depending on mark input.
             BF_Rowp = DataGridView1.Rows.Count
             If MV_kigf Then
-                DataGridView1.CurrentCell = DataGridView1(0, BF_Rowp - 1)
+                DataGridView1.CurrentCell = DataGridView1(MV_kigp, BF_Rowp - 1)
             Else
-                DataGridView1.CurrentCell = DataGridView1(1, BF_Rowp - 1)
+                DataGridView1.CurrentCell = DataGridView1(MV_keip, BF_Rowp - 1)
             End If
             LB_Fname.Text = FRW_Fname
         End If
@@ -210,9 +210,9 @@ Public Class mainapp
             SB_Pbox(1)
             BF_Rowp = DataGridView1.Rows.Count
             If MV_kigf = True Then
-                DataGridView1.CurrentCell = DataGridView1(0, BF_Rowp - 1)
+                DataGridView1.CurrentCell = DataGridView1(MV_kigp, BF_Rowp - 1)
             Else
-                DataGridView1.CurrentCell = DataGridView1(1, BF_Rowp - 1)
+                DataGridView1.CurrentCell = DataGridView1(MV_keip, BF_Rowp - 1)
             End If
             LB_Fname.Text = FRW_Fname
         End If
@@ -237,9 +237,9 @@ Public Class mainapp
             End If
             BF_Rowp = DataGridView1.Rows.Count
             If MV_kigf = True Then
-                DataGridView1.CurrentCell = DataGridView1(0, BF_Rowp - 1)
+                DataGridView1.CurrentCell = DataGridView1(MV_kigp, BF_Rowp - 1)
             Else
-                DataGridView1.CurrentCell = DataGridView1(1, BF_Rowp - 1)
+                DataGridView1.CurrentCell = DataGridView1(MV_keip, BF_Rowp - 1)
             End If
         End If
         F_loadinit = False
@@ -557,9 +557,9 @@ Public Class mainapp
         ' Row 0 is the new-row placeholder here. The cursor starts in Ckig with mark input on,
         ' otherwise in Ckei.
         If MV_kigf Then
-            DataGridView1.CurrentCell = DataGridView1(0, 0)
+            DataGridView1.CurrentCell = DataGridView1(MV_kigp, 0)
         Else
-            DataGridView1.CurrentCell = DataGridView1(1, 0)
+            DataGridView1.CurrentCell = DataGridView1(MV_keip, 0)
         End If
         F_loadinit = False
         BF_Movf = False
@@ -648,10 +648,8 @@ Public Class mainapp
         BF_Celp = e.ColumnIndex
         Dagv_Pold = e.RowIndex
         Dagv_Pnew = Dgvp.NewRowIndex
-        ' Columns 4 to 10 are Ctz1 to Ctz6 and Cjyur in the designer's column order, all read-only
-        ' computed cells, so validation stops here. This literal range has to change if the
-        ' columns are reordered.
-        If BF_Celp > 3 And BF_Celp < 11 Then
+        ' Ctz1 to Ctz6 and Cjyur are read-only computed cells, so validation stops here.
+        If BF_Celp >= MV_tz1p And BF_Celp <= MV_jyrp Then
             Exit Sub '取り材の項目ならば抜ける
         End If
         With Dgvp.Rows(BF_Rowp)
