@@ -108,7 +108,7 @@ Public Class Form2
                         Wtabn = True
                     Else
                         If Integer.TryParse(CType(sender, TextBox).Text, WW_int) Then
-                            If DT_Chk1(CInt(WW_int), WW_na) Then
+                            If DT_Chk1(WW_int, WW_na) Then
                                 WW_tabn = True
                                 Select Case WW_na
                                     Case "TB_kei" : NY_kei = WW_int
@@ -241,20 +241,20 @@ Public Class Form2
                 WW_fnm = "TB_kei"
                 ' A range failure only clears the result and leaves WW_err at 0, so EmesO is not
                 ' called here for it.
-                If DT_Chk1(CInt(WW_int), WW_fnm) = False Then
+                If DT_Chk1(WW_int, WW_fnm) = False Then
                     F_DtChk = False
                 Else
                     NY_kei = WW_int
                     WW_Fld = TB_siz
                     If Integer.TryParse(TB_siz.Text, WW_int) Then
                         WW_fnm = "TB_siz"
-                        If DT_Chk1(CInt(WW_int), WW_fnm) = False Then
+                        If DT_Chk1(WW_int, WW_fnm) = False Then
                             F_DtChk = False
                         Else
                             NY_siz = WW_int
                             WW_Fld = TB_hsu
                             If Integer.TryParse(TB_hsu.Text, WW_int) Then
-                                WW_fnm = "TB_hsu" : If DT_Chk1(CInt(WW_int), WW_fnm) = False Then F_DtChk = False Else NY_hns = WW_int
+                                WW_fnm = "TB_hsu" : If DT_Chk1(WW_int, WW_fnm) = False Then F_DtChk = False Else NY_hns = WW_int
                             Else
                                 WW_err = 10
                             End If

@@ -73,7 +73,7 @@ Public Class Form_KAjast
 
         If TypeOf sender Is System.Windows.Forms.TextBox Then
 
-            If Not e.KeyChar = CChar(ChrW(Keys.Return)) Then
+            If Not e.KeyChar = ChrW(Keys.Return) Then
 
                 Dim strObjct As String = DirectCast(sender, System.Windows.Forms.Control).Name
 
@@ -109,7 +109,7 @@ Public Class Form_KAjast
                     Exit Sub
                 End If
 
-                With CType(Me.Owner, Form_MeisMake)
+                With TForm
                     If .BSdata_Poi < 0 Then
                         MsgBox("明細でデータが選択されてません！", MsgBoxStyle.Critical)
                         Exit Sub
@@ -183,7 +183,7 @@ Public Class Form_KAjast
         Dim PD As Boolean = False
         SelKeiP = -1
 
-        With CType(Me.Owner, Form_MeisMake)
+        With TForm
             For Ci = 0 To Module1.ED_ks_cc - 1
 
                 If .BSdata(.BSdata_Poi).Dxx(Ci).Dxx = Pkei AndAlso .BSdata(.BSdata_Poi).Dxx(Ci).flg = True Then
@@ -383,7 +383,7 @@ Public Class Form_KAjast
         Dim RoSR As Integer = DGVAjust.CurrentRow.Index
         Dim CoSN As Integer = DGVAjust.CurrentCell.ColumnIndex
         ' Return is swallowed. In modes 3 and 4, only digits and Backspace get through.
-        If e.KeyChar = CChar(ChrW(Keys.Return)) Then
+        If e.KeyChar = ChrW(Keys.Return) Then
             e.Handled = True
         Else
             Select Case Ssno
@@ -501,7 +501,7 @@ Public Class Form_KAjast
 
                         End If
                     End With
-                        .BSdata(.BSdata_Poi).Dxx(SelKeiP).Lsz(CInt(Ci), 3) = Pval
+                        .BSdata(.BSdata_Poi).Dxx(SelKeiP).Lsz(Ci, 3) = Pval
                 Next Ci
 
                 .BSdata(.BSdata_Poi).ajsf = True

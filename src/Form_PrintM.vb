@@ -494,7 +494,7 @@ Public Class Form_PrintM
         Dim FontSizePt As Single = Tfnt.SizeInPoints * (96 / 72) * (Tfnt.FontFamily.GetCellAscent(FontStyle.Regular) / Tfnt.FontFamily.GetEmHeight(FontStyle.Regular))
         ' 0.35277778 is 25.4 / 72, millimetres per point; a 10 pt font is about 3.53 mm high. This
         ' height spaces the second address line.
-        Dim FontSizeMm2 As Single = CType(Tfnt.SizeInPoints, Single) * 0.35277778!
+        Dim FontSizeMm2 As Single = Tfnt.SizeInPoints * 0.35277778!
         '-----文字列描画に関する初期設定
         Dim itx As Integer
         If FU_PrjyohoC("font", iRtn, Pjyho, PageSet) Then
@@ -504,7 +504,7 @@ Public Class Form_PrintM
             Tfnt.Dispose() : TfntU.Dispose()
             Tfnt = New System.Drawing.Font(PF_LData(iRtn)(1), itx)
             TfntU = New System.Drawing.Font(PF_LData(iRtn)(1), itx, FontStyle.Underline)
-            FontSizeMm2 = CType(Tfnt.SizeInPoints, Single) * 0.35277778!
+            FontSizeMm2 = Tfnt.SizeInPoints * 0.35277778!
         End If
         Dim Tbru As System.Drawing.Brush = System.Drawing.Brushes.Black
         Dim TPen As New Pen(System.Drawing.Brushes.Black, 0.1!)

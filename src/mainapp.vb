@@ -464,7 +464,7 @@ Public Class mainapp
             EmesO(32, 0)
         Else
             For ix As Integer = 0 To LAST_lpp
-                Dgvpr = CType(Dgvp.Rows(ix), DataGridViewRow)
+                Dgvpr = Dgvp.Rows(ix)
                 If (Dgvpr.Cells("Ckei").Value <> Nothing And Dgvpr.Cells("Ckei").Value <> "") _
                  AndAlso (Dgvpr.Cells("Csiz").Value <> Nothing And Dgvpr.Cells("Csiz").Value <> "") _
                  AndAlso (Dgvpr.Cells("Chns").Value <> Nothing And Dgvpr.Cells("Chns").Value <> "") _
@@ -789,7 +789,7 @@ Umove_Ok:
         Cripoit = e.ColumnIndex
         If (Crpoint >= 0 And Cripoit >= 0) Then
             ' A count change made with Left or Right skips the next validation.
-            If Dgvp.Columns(CType(Cripoit, Integer)).Name = "Chns" And MV_Klfrt Then
+            If Dgvp.Columns(Cripoit).Name = "Chns" And MV_Klfrt Then
                 BF_Movf = True
             End If
         End If
