@@ -25,7 +25,6 @@ Public Class Form2
 
     'すべてのコントロールGiotfucusイベント ：このフォーム内限定
     Private Sub AllGfocus_Text(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.LostFocus
-        Dim B_ctl As Control = Me.ActiveControl
     End Sub
     '全体KeyDownイベント
     Private Sub All_KeyDown_Text(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

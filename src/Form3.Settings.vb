@@ -441,7 +441,7 @@ Partial Public Class Form3
 
     Private Sub BT_M1reg_Click(sender As Object, e As EventArgs) Handles BT_M1reg.Click
 
-        Dim W_samc, I_w, I_si As Integer
+        Dim W_samc, I_si As Integer
         Dim wtex As String
 
         W_samc = -1

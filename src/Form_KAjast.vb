@@ -14,9 +14,6 @@ Public Class Form_KAjast
     Dim DgvKypEvf As Boolean = False
 
     Private Sub Form_KAjast_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ctrl As Control
-        Dim ctrl2 As Control
-
         DGVAjust.RowHeadersWidth = 65
         DGVAjust.Columns(0).HeaderCell.Style.Alignment =
                         DataGridViewContentAlignment.MiddleCenter
@@ -178,7 +175,6 @@ Public Class Form_KAjast
     ''' selected.
     ''' </summary>
     Private Function F_Kei_Chk(ByVal Pkei As Integer) As Boolean
-        Dim Ckei As Integer
         Dim Ci As Integer
         Dim PD As Boolean = False
         SelKeiP = -1
@@ -289,7 +285,6 @@ Public Class Form_KAjast
         Dim Pcnt As Long
         Dim SzZ As Long
         Dim TaniZ As Long
-        Dim Tanicol As Integer
         Dim kG As Long = 0
 
         With TForm

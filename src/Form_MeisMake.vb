@@ -387,7 +387,6 @@ Public Class Form_MeisMake
             FmInit = False
             Return
         End If
-        Dim ITEMTABLE As DataGridView = mainapp.DataGridView1
 
         dt = New DataTable
 

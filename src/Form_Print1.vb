@@ -363,9 +363,8 @@ Public Class Form_Print1
         objFont.Dispose()
 
         ' *** 印字可能行数の計算 ***
-        Dim Po_Hpt As Single = PoPagH
         Dim Po_Did As Single
-        Po_Did = Po_Hpt - PoDop(1) - PFont_Hs - Po_pgsp.Margins.Bottom
+        Po_Did = PoPagH - PoDop(1) - PFont_Hs - Po_pgsp.Margins.Bottom
 
         ' Assigning a Single to an Integer rounds rather than truncates, so a count rounded up is
         ' reduced by one. For example, 250 / 6 = 41.67 rounds to 42, and 6 * 42 = 252 > 250 gives

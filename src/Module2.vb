@@ -110,7 +110,6 @@ Module Module2
             DnpIow = DGV_Ipoi - 1
             mainapp.DataGridView1.Rows.Insert(DnpIow)
         Else
-            DnpIow = mainapp.DataGridView1.Rows.Count
             ' An appended row is addressed by LAST_lpp, so LAST_lpp must equal the index of the
             ' row added next.
             DnpIow = LAST_lpp
@@ -158,11 +157,8 @@ Module Module2
         Dim Dle As Integer          ' (W)
         Dim Dil As Integer          ' (W)
         Dim dm1 As Boolean
-        Dim Wkei As Integer = IKei
-        Dim Wsiz As Integer = ISiz
-        Dim Whns As Integer = IHns
-        '   径(Wkei)のインデックス取得
-        If Ipoi = -1 Then Ipoi = Dxx_chk(Wkei)          '   (R)  径(Wkei)のインデックス取得
+        '   径(IKei)のインデックス取得
+        If Ipoi = -1 Then Ipoi = Dxx_chk(IKei)          '   (R)  径(IKei)のインデックス取得
         ' This starts above any remainder, because a remainder is always below the cut size and a
         ' checked cut size is at most 12000.
         Dwx = 15000                                                     '   (W)  最小あまり取得
@@ -170,18 +166,18 @@ Module Module2
         Dle = ED_ks(Ipoi).Mxp - 1                                       '   (W)  サーチ終了インデックス  '
         ' A cut of at least Mxs, or of at least Mis on a 500 multiple, takes its own stock bar per
         ' piece. OTdt(1) holds that stock length and OTdt(2) the quantity.
-        If TKeisan_s02(Ipoi, Wsiz) Then                                 ' 2.1.4.1    1本取り可能か確認（短尺送り）
-            Dwd = TKeisan_s1(Ipoi, Wsiz, DIh)                           ' 2.1.4.1-1  鉄筋定尺取得     （短尺送り）
+        If TKeisan_s02(Ipoi, ISiz) Then                                 ' 2.1.4.1    1本取り可能か確認（短尺送り）
+            Dwd = TKeisan_s1(Ipoi, ISiz, DIh)                           ' 2.1.4.1-1  鉄筋定尺取得     （短尺送り）
             OTdt(1) = Dwd                                               '   (O)  長尺
-            OTdt(2) = Whns                                              '   (O)  短尺送り回数
+            OTdt(2) = IHns                                              '   (O)  短尺送り回数
             OTdt(3) = 1                                                 '   (O)  1本取り本数
             OTdt(4) = 0                                                 '   (O)  短尺
             OTdt(5) = 0                                                 '   (O)  端数
             OTdt(6) = 0                                                 '   (O)  端数
-        ElseIf TKeisan_s03(Ipoi, Wsiz, Whns) Then                       ' 2.1.4.2    定尺取りが可能かチェック（定尺）
-            OTdt(1) = Wsiz * Whns                                       '   (O)  長尺
+        ElseIf TKeisan_s03(Ipoi, ISiz, IHns) Then                       ' 2.1.4.2    定尺取りが可能かチェック（定尺）
+            OTdt(1) = ISiz * IHns                                       '   (O)  長尺
             OTdt(2) = 1                                                 '   (O)  短尺送り
-            OTdt(3) = OTdt(1) / Wsiz                                    '   (O)  1本取り本数
+            OTdt(3) = OTdt(1) / ISiz                                    '   (O)  1本取り本数
             OTdt(4) = 0                                                 '   (O)  短尺
             OTdt(5) = 0                                                 '   (O)  端数
             OTdt(6) = 0                                                 '   (O)  端数
@@ -189,8 +185,8 @@ Module Module2
             If KJtype = 1 Or KJtype = 2 Then
                 For Dwi2 As Integer = Dls To Dle                        '      定尺探索（最短尺）
                     Dwt = ED_ks(Ipoi).Lsz(0, Dwi2)                      '   (W)  定尺
-                    If Dwt >= Wsiz Then
-                        Dwd = Dwt Mod Wsiz                              '   (W)  あまり
+                    If Dwt >= ISiz Then
+                        Dwd = Dwt Mod ISiz                              '   (W)  あまり
                         ' The strict comparison keeps the earlier column when two remainders tie.
                         If Dwd < Dwx Then
                             Dwx = Dwd                                   '   (W)  最小あまり更新
@@ -201,15 +197,15 @@ Module Module2
                     ' Fix truncates the floating division, so 10000 / 3000 = 3.33 gives 3 pieces
                     ' per bar. The scan stops as soon as one stock bar can hold the whole
                     ' quantity.
-                    Dsu = Fix(Dwt / Wsiz)                               '   (W)  評価される当たり本数
-                    If Whns <= Dsu Then Exit For
+                    Dsu = Fix(Dwt / ISiz)                               '   (W)  評価される当たり本数
+                    If IHns <= Dsu Then Exit For
                 Next Dwi2
             ElseIf KJtype = 3 Then
                 dm1 = False
                 For Dwi2 As Integer = Dls To Dle                        '      定尺探索（最短尺）'
                     Dwt = ED_ks(Ipoi).Lsz(0, Dwi2)                      '   (W)  定尺'
-                    If Dwt >= Wsiz Then
-                        Dwd = Dwt Mod Wsiz                              '   (W)  あまり'
+                    If Dwt >= ISiz Then
+                        Dwd = Dwt Mod ISiz                              '   (W)  あまり'
                         ' Type 3 keeps scanning after the first zero remainder. It moves Dil to
                         ' each later stock length that also divides evenly, so it ends on the last
                         ' such one before the loop stops.
@@ -223,30 +219,30 @@ Module Module2
                             End If
                         End If
                     End If
-                    Dsu = Fix(Dwt / Wsiz)                               '   (W)  評価される当たり本数'
+                    Dsu = Fix(Dwt / ISiz)                               '   (W)  評価される当たり本数'
 
-                    If Whns <= Dsu Then Exit For
+                    If IHns <= Dsu Then Exit For
                 Next Dwi2
             End If
             OTdt(1) = ED_ks(Ipoi).Lsz(0, Dil)                           '   (O)  長尺'
-            Dsu = Fix(OTdt(1) / Wsiz)                                   '   (W)  1本の定尺取り本数'
-            If Whns <= Dsu Then                                         '      定尺で1本以上取り出来る場合'
+            Dsu = Fix(OTdt(1) / ISiz)                                   '   (W)  1本の定尺取り本数'
+            If IHns <= Dsu Then                                         '      定尺で1本以上取り出来る場合'
                 OTdt(2) = 1                                             '   (O)  短尺送り'
-                OTdt(3) = Whns                                          '   (O)  1本取り本数'
+                OTdt(3) = IHns                                          '   (O)  1本取り本数'
                 OTdt(5) = 0
                 OTdt(6) = 0
             Else                                                        '      定尺1本取りが出来ない場合'
                 ' When one stock bar cannot hold the whole quantity, this is the count of fully
                 ' used bars, which can exceed 1. For example, a 3000 cut from a 9000 stock gives 3
                 ' per bar, so 10 pieces give 3 bars and 1 left over.
-                OTdt(2) = Fix(Whns / Dsu)                               '   (O)  短尺（必ず１）'
+                OTdt(2) = Fix(IHns / Dsu)                               '   (O)  短尺（必ず１）'
                 OTdt(3) = Dsu                                           '   (O)  1本取り'
-                OTdt(6) = Whns Mod Dsu                                  ' ---(O)  単体本数'
+                OTdt(6) = IHns Mod Dsu                                  ' ---(O)  単体本数'
             End If
             ' Leftover pieces are laid end to end on one extra bar. For example, 1 × 3000 = 3000
             ' goes on the shortest stock length of at least 3000.
             If OTdt(6) <> 0 Then                                        '      端尺がある場合'
-                Dwx = OTdt(6) * Wsiz                                    '   (W)  長尺'
+                Dwx = OTdt(6) * ISiz                                    '   (W)  長尺'
                 OTdt(4) = TKeisan_s1(Ipoi, Dwx, DIh)                    '   (O)  短尺定尺'
                 OTdt(5) = 1                                             '   (O)  短尺定尺本数'
             Else

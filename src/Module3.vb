@@ -135,7 +135,6 @@ Module Module3
     Public Function M2_Hs3() As Boolean
         'Idata這讀み込み
         Dim dg1 As DataGridView = mainapp.DataGridView1
-        Dim lp%
         Dim kei$
         Dim siz$
         Dim hns$
@@ -145,11 +144,10 @@ Module Module3
         Dim chr_2$
         Dim chr_3$
         Dim chr_4$
-        Dim chr_5$
         Dim ercheck As Boolean
 
         Dim Plpl As Integer
-        Dim cou0&, cou1&
+        Dim cou0&
 
         ercheck = False
 
@@ -252,7 +250,6 @@ Module Module3
         '戻値 True: 同じ径が無い Fals: 正常終了
         Dim ercheck As Boolean
         Dim sl%, kbn%
-        Dim lp%
 
         ercheck = False
         For sl = 0 To ED_ks_cc - 1
@@ -324,9 +321,8 @@ Module Module3
 
     End Sub
     Public Sub M2_Hs5()
-        Dim w0dkusr!
         Dim Pxdk(6) As Long
-        Dim sl%, tl%, kln0%, ntp%
+        Dim sl%, tl%
         Dim cflg As Boolean
         For sl = 0 To Idata_c - 2
             With Idata(sl)
@@ -366,7 +362,6 @@ Module Module3
     End Sub
     Public Sub BUN_Hs01()
         Dim dg1 As DataGridView = mainapp.DataGridView1
-        Dim lp%
         Dim kei$
         Dim hns(3) As String
         Dim chr_t$
@@ -408,8 +403,6 @@ Module Module3
         'suujyu keisann
         '仕様変更対応　2015.08.02
         Dim kei_w() As Long = New Long(6) {}
-        Dim klm0%, ntp%
-        Dim Pxdk() As Long
         Dim bln As Boolean
         Dim l1&, l2&, l3&
         l3 = Idata_c - 1

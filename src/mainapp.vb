@@ -914,8 +914,6 @@ Umove_Ok:
         Ccp = Dgvp.CurrentCell.ColumnIndex
 
         CdF = Dgvp.IsCurrentCellDirty
-        Crp = DataGridView1.CurrentRow.Index
-        Ccp = DataGridView1.CurrentCell.ColumnIndex
         If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
             ' Enter moves through diameter, cut length and count, then to Cbun when class input is
@@ -930,7 +928,7 @@ Umove_Ok:
                 ' already has a weight.
                 If Crp < Dgvp.Rows.Count - 1 Then
                     Dim SWP As String = CType(Dgvp.Rows(Crp).Cells(MV_jyrp).Value, String)
-                    If CdF = False And Not String.IsNullOrEmpty(CType(Dgvp.Rows(Crp).Cells(MV_jyrp).Value, String)) Then
+                    If CdF = False And Not String.IsNullOrEmpty(SWP) Then
                         'MV_hnsp入力有り無し、修正なし New行なし&Edit_rowデータあり 
                         Dim kig_p As Integer = MV_kigp
                         If CB_M_Kiginp.Checked = False Then kig_p = MV_keip
