@@ -20,7 +20,7 @@ Public Class Form_MeisMake
             Text = paramText
         End Sub
     End Structure
-    Structure B_Sdada
+    Structure B_Sdata
         ''' <summary> 分類ＯＫフラグ</summary>
         Public bunf As Boolean
         ''' <summary> 再調整計算実行後のＯＫフラグ</summary>
@@ -49,7 +49,7 @@ Public Class Form_MeisMake
     ''' Index 0 holds all data, and indexes 1 to 6 hold the categories for Sclisf(0) to Sclisf(5).
     ''' The combo's ID column is this index.
     ''' </summary>
-    Public BSdata(6) As B_Sdada ''集計データ
+    Public BSdata(6) As B_Sdata ''集計データ
     ''' <summary>
     ''' The value is -1 until the first Ms_DgvOut call sets it.
     ''' </summary>
@@ -57,7 +57,7 @@ Public Class Form_MeisMake
     Private MsUsCpoi As Integer = -1
 
     Private ColumnHeaderRowCount As Integer = 3 'ヘッダー行の数
-    Private columnHeaderrRowHeight As Integer = 18 'ヘッダーの行の高さ
+    Private columnHeaderRowHeight As Integer = 18 'ヘッダーの行の高さ
 
     '' 列ヘッダー（1段目：呼び名、2段目：規格）
     Public HeaderCells() As HeaderCell = {
@@ -117,7 +117,7 @@ Public Class Form_MeisMake
 
         ' ヘッダーの高さがセルの高さ以下である間に変更されないように
         ' ヘッダーの行数を考慮して高さを設定する。
-        DGVMeis.ColumnHeadersHeight = columnHeaderrRowHeight * ColumnHeaderRowCount
+        DGVMeis.ColumnHeadersHeight = columnHeaderRowHeight * ColumnHeaderRowCount
 
         ' Rows 0 to 17 are lengths 3500 to 12000 in steps of 500, matching Lsz rows 0 to 17. Row
         ' 18 is the weight total.
@@ -353,7 +353,7 @@ Public Class Form_MeisMake
                  DGVMeis.RowHeadersDefaultCellStyle.Font, rec, DGVMeis.RowHeadersDefaultCellStyle.ForeColor,
                  TextFormatFlags.VerticalCenter Or TextFormatFlags.Right)
 
-            rec = New Rectangle(1, 1 + columnHeaderrRowHeight, DGVMeis.RowHeadersWidth - 4, DGVMeis.Rows(e.RowIndex).Height)
+            rec = New Rectangle(1, 1 + columnHeaderRowHeight, DGVMeis.RowHeadersWidth - 4, DGVMeis.Rows(e.RowIndex).Height)
             TextRenderer.DrawText(e.Graphics, "規　格",
                  DGVMeis.RowHeadersDefaultCellStyle.Font, rec, DGVMeis.RowHeadersDefaultCellStyle.ForeColor,
                  TextFormatFlags.VerticalCenter Or TextFormatFlags.Right)

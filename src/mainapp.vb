@@ -587,9 +587,9 @@ Public Class mainapp
         ' is left hidden.
         If vsBar.Visible = False AndAlso Not US_Mono Then
             ' データの行数によってスクロールバーが隠れて出てしまうことも考慮してみる
-            Const BodderWidth As Integer = 2
+            Const BorderWidth As Integer = 2
             vsBar.Location = New Point(DataGridView1.ClientRectangle.Width - vsBar.Width, 0)
-            vsBar.Size = New Size(vsBar.Width, DataGridView1.ClientRectangle.Height - BodderWidth)
+            vsBar.Size = New Size(vsBar.Width, DataGridView1.ClientRectangle.Height - BorderWidth)
             vsBar.Show()
         End If
     End Sub
