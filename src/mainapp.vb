@@ -991,6 +991,12 @@ Umove_Ok:
         End If
     End Sub
 
+    Private Sub DataGridView1_MouseDown(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseDown
+        ' A click moves the cursor with no key, so SelectionChanged must not take its move for the
+        ' last key's, such as Enter's move to the next line.
+        Dagv_Keym = ""
+    End Sub
+
     Private Sub DataGridView1_MouseClick(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseClick
         Dim Crp, Ccp As Integer
         Crp = DataGridView1.CurrentRow.Index

@@ -20,7 +20,7 @@ Public Class EntryTests
     End Sub
 
     <Fact>
-    Sub Grid_TickingMarkInput_LeavesTheCursorOnTheNewRow()
+    Sub Grid_AfterReturn_TickingMarkInputLeavesTheCursorOnTheNewRow_AClickMovesItToTheClickedCell()
         Dim g = m.DataGridView1
         Ui.Type(g, 0, "Ckei", "13")
         Ui.Type(g, 0, "Csiz", "3000")
@@ -30,6 +30,11 @@ Public Class EntryTests
         Ui.Run(m, "DgvTextc_PreviewKeyDown", g, New PreviewKeyDownEventArgs(Keys.Enter))
         m.CB_M_Kiginp.Checked = True
         Assert.Equal({1, g.Columns("Ckei").Index}, {g.CurrentCell.RowIndex, g.CurrentCell.ColumnIndex})
+        ' The grid handles a press of the mouse button on the new row's cut length.
+        Dim r = g.GetCellDisplayRectangle(g.Columns("Csiz").Index, 1, False)
+        Ui.Run(g, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0))
+        Assert.Equal({1, g.Columns("Csiz").Index}, {g.CurrentCell.RowIndex, g.CurrentCell.ColumnIndex})
+        Assert.Equal("10", g.Rows(0).Cells("Chns").Value)
     End Sub
 
     <Fact>
