@@ -835,6 +835,13 @@ Umove_Ok:
         Ccp = Dgvp.CurrentCell.ColumnIndex
         If e.KeyCode = Keys.Enter Then
             If Dgvp.IsCurrentCellInEditMode Then
+            ElseIf Dgvp.CurrentRow.IsNewRow Then
+                ' The new row has no line for the grid to move down to, so the only move is
+                ' KeyPress's, from a cell that was not edited. Mono raises no CellValidating for
+                ' leaving that cell, which would clear the last edit's Dagv_Mode (else
+                ' SelectionChanged steps back a line as after a committed edit) and use up BF_Movf
+                ' (else the next value typed goes unchecked), so neither is left set here.
+                Dagv_Mode = False
             Else
                 ' Enter outside edit mode sets BF_Movf, so the move the grid then makes is not
                 ' validated.

@@ -38,6 +38,23 @@ Public Class EntryTests
     End Sub
 
     <Fact>
+    Sub Grid_ReturnOnTheNewRowsUntypedCell_MovesOnInThatRow_AndTheNextValueIsChecked()
+        Dim g = m.DataGridView1
+        Ui.Type(g, 0, "Ckei", "13")
+        Ui.Type(g, 0, "Csiz", "3000")
+        Ui.Type(g, 0, "Chns", "10")
+        ' As after Return through to the next line, Return again with nothing typed.
+        g.CurrentCell = g.Rows(1).Cells("Ckei")
+        Ui.Run(m, "DgvTextc_PreviewKeyDown", g, New PreviewKeyDownEventArgs(Keys.Enter))
+        Ui.Run(g, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Ui.Run(g, "OnKeyPress", New KeyPressEventArgs(ControlChars.Cr))
+        Assert.Equal({1, g.Columns("Csiz").Index}, {g.CurrentCell.RowIndex, g.CurrentCell.ColumnIndex})
+        Ui.Type(g, 1, "Csiz", "150")
+        Assert.StartsWith("切寸法に２００㎜以下", u.Last)
+        Assert.Equal({"10", "29.85"}, {g.Rows(0).Cells("Chns").Value, g.Rows(0).Cells("Cjyur").Value})
+    End Sub
+
+    <Fact>
     Sub Grid_PastedCategory_IsRefusedWithAMessage()
         m.CB_M_buninp.Checked = True
         Ui.Type(m.DataGridView1, 0, "Cbun", "x")
