@@ -2,12 +2,18 @@
 Public Class EntryTests
     Inherits ProgramTest
 
-    <Fact>
-    Sub Grid_TypedLine_GetsItsStockAndWeight_BadValuesAreRefused()
+    ''' <summary>Types row 1's line, 13 / 3000 / 10, cell by cell.</summary>
+    Private Function TypeFirstLine() As DataGridView
         Dim g = m.DataGridView1
         Ui.Type(g, 0, "Ckei", "13")
         Ui.Type(g, 0, "Csiz", "3000")
         Ui.Type(g, 0, "Chns", "10")
+        Return g
+    End Function
+
+    <Fact>
+    Sub Grid_TypedLine_GetsItsStockAndWeight_BadValuesAreRefused()
+        Dim g = TypeFirstLine()
         Assert.Equal({"6,000", "5", "2", "", "", "", "29.85"}, Enumerable.Range(4, 7).Select(Function(i) CStr(g.Rows(0).Cells(i).Value)).ToArray())
         Assert.Empty(u.Texts)
         ' A new cut length recalculates the line.
@@ -21,10 +27,7 @@ Public Class EntryTests
 
     <Fact>
     Sub Grid_AfterReturn_TickingMarkInputLeavesTheCursorOnTheNewRow_AClickMovesItToTheClickedCell()
-        Dim g = m.DataGridView1
-        Ui.Type(g, 0, "Ckei", "13")
-        Ui.Type(g, 0, "Csiz", "3000")
-        Ui.Type(g, 0, "Chns", "10")
+        Dim g = TypeFirstLine()
         ' As after Return through to the next line.
         g.CurrentCell = g.Rows(1).Cells("Ckei")
         Ui.Run(m, "DgvTextc_PreviewKeyDown", g, New PreviewKeyDownEventArgs(Keys.Enter))
@@ -39,10 +42,7 @@ Public Class EntryTests
 
     <Fact>
     Sub Grid_ReturnOnTheNewRowsUntypedCell_MovesOnInThatRow_AndTheNextValueIsChecked()
-        Dim g = m.DataGridView1
-        Ui.Type(g, 0, "Ckei", "13")
-        Ui.Type(g, 0, "Csiz", "3000")
-        Ui.Type(g, 0, "Chns", "10")
+        Dim g = TypeFirstLine()
         ' As after Return through to the next line, Return again with nothing typed.
         g.CurrentCell = g.Rows(1).Cells("Ckei")
         Ui.Run(m, "DgvTextc_PreviewKeyDown", g, New PreviewKeyDownEventArgs(Keys.Enter))
