@@ -45,6 +45,7 @@ Public Class mainapp
     Private Dagv_Delet As Boolean = False 'Delete取り材クリア時にtrue
     Private Flg_Tab As Boolean = False 'タブキーで移動した場合にtrue
     Private Dag_SCf As Boolean = False
+    Private Dagv_Entc As DataGridViewCell = Nothing '入力モード外でEnterを押したセル (Monoのグリッドが下へ移動した時に戻す)
 #End Region
     Private Sub CB_M_Kiginp_CheckedChanged(sender As Object, e As EventArgs) Handles CB_M_Kiginp.CheckedChanged
         If F_loadinit Then Exit Sub
@@ -843,9 +844,14 @@ Umove_Ok:
                 ' (else the next value typed goes unchecked), so neither is left set here.
                 Dagv_Mode = False
             Else
-                ' Enter outside edit mode sets BF_Movf, so the move the grid then makes is not
-                ' validated.
+                ' Above the new row, Mono's grid also moves the cursor down although Handled is
+                ' set, and raises no CellValidating either. Dagv_Mode is cleared as on the new row;
+                ' BF_Movf keeps the grid handlers from acting on that move, and SelectionChanged
+                ' puts the cursor back on this cell and clears BF_Movf, for KeyPress to move on
+                ' from here.
                 BF_Movf = True
+                Dagv_Mode = False
+                Dagv_Entc = Dgvp.CurrentCell
             End If
             e.Handled = True
         ElseIf e.KeyCode = Keys.ShiftKey Then
@@ -1098,6 +1104,14 @@ Umove_Ok:
         Dim ColNam As String
         Dim Crp, Ccp As Integer
         Dim Dgvp As DataGridView = CType(sender, DataGridView)
+        If Dagv_Entc IsNot Nothing Then
+            ' Mono's grid has moved the cursor down on Enter (see KeyDown); it goes back.
+            Dim Celp As DataGridViewCell = Dagv_Entc
+            Dagv_Entc = Nothing
+            Dgvp.CurrentCell = Celp
+            BF_Movf = False
+            Exit Sub
+        End If
         ColNam = Dgvp.CurrentCell.OwningColumn.Name
         Crp = Dgvp.CurrentRow.Index
         Ccp = Dgvp.CurrentCell.ColumnIndex

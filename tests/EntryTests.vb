@@ -11,6 +11,13 @@ Public Class EntryTests
         Return g
     End Function
 
+    ''' <summary>Presses Return, with nothing typed, through the grid's own key handling.</summary>
+    Private Sub PressReturn(g As DataGridView)
+        Ui.Run(m, "DgvTextc_PreviewKeyDown", g, New PreviewKeyDownEventArgs(Keys.Enter))
+        Ui.Run(g, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Ui.Run(g, "OnKeyPress", New KeyPressEventArgs(ControlChars.Cr))
+    End Sub
+
     <Fact>
     Sub Grid_TypedLine_GetsItsStockAndWeight_BadValuesAreRefused()
         Dim g = TypeFirstLine()
@@ -45,13 +52,21 @@ Public Class EntryTests
         Dim g = TypeFirstLine()
         ' As after Return through to the next line, Return again with nothing typed.
         g.CurrentCell = g.Rows(1).Cells("Ckei")
-        Ui.Run(m, "DgvTextc_PreviewKeyDown", g, New PreviewKeyDownEventArgs(Keys.Enter))
-        Ui.Run(g, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-        Ui.Run(g, "OnKeyPress", New KeyPressEventArgs(ControlChars.Cr))
+        PressReturn(g)
         Assert.Equal({1, g.Columns("Csiz").Index}, {g.CurrentCell.RowIndex, g.CurrentCell.ColumnIndex})
         Ui.Type(g, 1, "Csiz", "150")
         Assert.StartsWith("切寸法に２００㎜以下", u.Last)
         Assert.Equal({"10", "29.85"}, {g.Rows(0).Cells("Chns").Value, g.Rows(0).Cells("Cjyur").Value})
+    End Sub
+
+    <Fact>
+    Sub Grid_ReturnOnAFinishedLinesUntypedCount_MovesToTheNextLine_AndTheNextEditThereIsRecalculated()
+        Dim g = TypeFirstLine()
+        g.CurrentCell = g.Rows(0).Cells("Chns")
+        PressReturn(g)
+        Assert.Equal({1, g.Columns("Ckei").Index}, {g.CurrentCell.RowIndex, g.CurrentCell.ColumnIndex})
+        Ui.Type(g, 0, "Chns", "12")
+        Assert.Equal({"6", "35.82"}, {g.Rows(0).Cells("Ctz2").Value, g.Rows(0).Cells("Cjyur").Value})
     End Sub
 
     <Fact>
