@@ -836,22 +836,21 @@ Umove_Ok:
         Ccp = Dgvp.CurrentCell.ColumnIndex
         If e.KeyCode = Keys.Enter Then
             If Dgvp.IsCurrentCellInEditMode Then
-            ElseIf Dgvp.CurrentRow.IsNewRow Then
-                ' The new row has no line for the grid to move down to, so the only move is
-                ' KeyPress's, from a cell that was not edited. Mono raises no CellValidating for
-                ' leaving that cell, which would clear the last edit's Dagv_Mode (else
-                ' SelectionChanged steps back a line as after a committed edit) and use up BF_Movf
-                ' (else the next value typed goes unchecked), so neither is left set here.
-                Dagv_Mode = False
             Else
-                ' Above the new row, Mono's grid also moves the cursor down although Handled is
-                ' set, and raises no CellValidating either. Dagv_Mode is cleared as on the new row;
-                ' BF_Movf keeps the grid handlers from acting on that move, and SelectionChanged
-                ' puts the cursor back on this cell and clears BF_Movf, for KeyPress to move on
-                ' from here.
-                BF_Movf = True
+                ' Enter on a cell that was not edited moves on by KeyPress's rule. Mono raises no
+                ' CellValidating for leaving that cell, which would clear the last edit's Dagv_Mode
+                ' (else SelectionChanged steps back a line as after a committed edit), so it is
+                ' cleared here.
                 Dagv_Mode = False
-                Dagv_Entc = Dgvp.CurrentCell
+                If Not Dgvp.CurrentRow.IsNewRow Then
+                    ' Above the new row, Mono's grid also moves the cursor down although Handled is
+                    ' set. BF_Movf keeps the grid handlers from acting on that move; SelectionChanged
+                    ' puts the cursor back on this cell and clears BF_Movf (else the next value
+                    ' typed goes unchecked), for KeyPress to move on from here. The new row has no
+                    ' line below, so the grid makes no move there.
+                    BF_Movf = True
+                    Dagv_Entc = Dgvp.CurrentCell
+                End If
             End If
             e.Handled = True
         ElseIf e.KeyCode = Keys.ShiftKey Then
